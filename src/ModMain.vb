@@ -1,0 +1,63 @@
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.IO
+Friend Module ModMain
+
+
+    Sub Test()
+        Try
+            Application.Run(New FrmTemplateManagement)
+        Catch cryptEx As System.Security.Cryptography.CryptographicException
+            ErrMsg(cryptEx.Message)
+        End Try
+    End Sub
+
+    Sub TestUC_Main()
+        Dim fsIn As System.IO.FileStream = File.Open("C:\Inetpub\wwwroot\MORE\MoreWELDETO\MoreWELDETO.opx", FileMode.Open, FileAccess.Read)
+        Dim bf As New BinaryFormatter
+        Dim o As WELDETOProject = bf.Deserialize(fsIn)
+
+        Dim aForm As FrmTest = New FrmTest
+        aForm.SetWELDETOProject(o)
+        Application.Run(aForm)
+
+    End Sub
+
+    <STAThread()> _
+    Public Sub main()
+        WELDETOStart()
+    End Sub
+
+    Public Sub WELDETOStart()
+        If Not CheckTemplate() Then Application.Exit() : Exit Sub
+        Application.Run(New FrmMain)
+    End Sub
+
+    Private Function CheckTemplate() As Boolean
+        Dim ztmpPath As String = Path.GetDirectoryName(Application.ExecutablePath) + "\_Template\"
+        Dim ztmpWELDETOBaseFile As String = ztmpPath + "Template_WELDETO_Base_VB" + ".enc"
+        Dim ztmpWELDETOBaseFile_CS As String = ztmpPath + "Template_WELDETO_Base_CS" + ".enc"
+        Dim ztmpSQLFile As String = ztmpPath + "Template_SQL" + ".enc"
+        Dim ztmpVBCFile As String = ztmpPath + "WELDETO_VBCAdapter" + ".exe"
+
+        If Not File.Exists(ztmpWELDETOBaseFile) Then
+            ErrMsg("Can't find Obbligato class template for BASE class generator (VB.NET), Obbligato Class Generator can not offer service.")
+            Return False
+        End If
+
+        If Not File.Exists(ztmpWELDETOBaseFile_CS) Then
+            ErrMsg("Can't find Obbligato class template for BASE class generator (C#), Obbligato Class Generator can not offer service.")
+            Return False
+        End If
+
+        If Not File.Exists(ztmpSQLFile) Then
+            ErrMsg("Can't find Obbligato class template for SQL server, Obbligato Class Generator can not offer service.")
+            Return False
+        End If
+
+        If Not File.Exists(ztmpVBCFile) Then
+            ErrMsg("Can't find VB Compiler Adapater for Obbligato class generator, Obbligato Class Generator can not offer service.")
+            Return False
+        End If
+        Return True
+    End Function
+End Module
