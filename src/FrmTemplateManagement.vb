@@ -30,7 +30,7 @@ Public Class FrmTemplateManagement
                         System.IO.File.Delete(AppPath & "\_Template\Template_SQL.enc")
                     End If
 
-                    TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_SQL.enc", False)
+                    TriDesWorkShop.TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_SQL.enc", False)
                     UpdateLabel()
                 Catch ex As Security.Cryptography.CryptographicException
                     ErrMsg("There is something wrong with Cryptoraphy... Operation is failed." & vbNewLine + ex.Message)
@@ -62,7 +62,7 @@ Public Class FrmTemplateManagement
                         System.IO.File.Delete(AppPath & "\_Template\Template_WELDETO_Base_VB.enc")
                     End If
 
-                    TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_WELDETO_Base_VB.enc", False)
+                    TriDesWorkShop.TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_WELDETO_Base_VB.enc", False)
                     UpdateLabel()
                 Catch ex As Security.Cryptography.CryptographicException
                     ErrMsg("There is something wrong with Cryptoraphy... Operation is failed." & vbNewLine + ex.Message)
@@ -116,7 +116,7 @@ Public Class FrmTemplateManagement
                         System.IO.File.Delete(AppPath & "\_Template\Template_WELDETO_Base_CS.enc")
                     End If
 
-                    TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_WELDETO_Base_CS.enc", False)
+                    TriDesWorkShop.TriDESLockFile(ModGlobal._TemplatePassword, OpenFileDialog1.FileName, AppPath & "\_Template\Template_WELDETO_Base_CS.enc", False)
                     UpdateLabel()
                 Catch ex As Security.Cryptography.CryptographicException
                     ErrMsg("There is something wrong with Cryptoraphy... Operation is failed." & vbNewLine + ex.Message)

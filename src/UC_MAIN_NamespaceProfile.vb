@@ -228,14 +228,14 @@ Public Class UC_MAIN_NamespaceProfile
 
     Private Sub ToCode_CS()
         Dim GenCode As New GenerateCode_CS_ForAll(oProject, 4)
-        Dim str As StringBuilder = GenCode.ToCode()
+        Dim str As String = GenCode.ToCode()
         frmParent.NewCodeWindow("All Library", str)
 
     End Sub
 
     Private Sub ToCode_API()
         Dim GenCode As New GenerateCode_API_ForAll(oProject, 4)
-        Dim str As StringBuilder = GenCode.ToCode()
+        Dim str As String = GenCode.ToCode()
         frmParent.NewCodeWindow("Obbligato WEB API", str)
 
     End Sub

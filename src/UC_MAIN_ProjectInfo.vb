@@ -121,7 +121,9 @@ Public Class UC_MAIN_ProjectInfo
         oProject = o
 
         ' Clearing first lets a second project load replace the rows instead of appending eleven
-        ' more.
+        ' more. The grid is unbound while rows are added: Mono's DataGrid loses its current-row
+        ' tracking when rows are added to a bound, shown grid.
+        DataGrid1.DataSource = Nothing
         DS_PrjInfo.Tables(0).Rows.Clear()
 
         Dim dr As DataRow = DS_PrjInfo.Tables(0).NewRow
@@ -193,7 +195,7 @@ Public Class UC_MAIN_ProjectInfo
         dr("Property") = o.ProjectInfo.AsmDescription
         DS_PrjInfo.Tables(0).Rows.Add(dr)
 
-        DataGrid1.Refresh()
+        DataGrid1.DataSource = DS_PrjInfo.Tables(0)
 
         ' The designer starts the control disabled. It is enabled only once rows exist, which
         ' keeps ButUpdate_Click from running against an empty grid.

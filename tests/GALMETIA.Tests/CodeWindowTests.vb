@@ -1,0 +1,46 @@
+Imports GALMETIA
+
+Public Class CodeWindowTests
+    ''' <summary>Job 11: Close All Documents asks once, and Yes to all saves every unsaved window.</summary>
+    <Fact>
+    Public Sub YesToAllSavesEveryWindowAfterOneQuestion()
+        Dim main As New FrmMain
+        main.Show()
+        main.NewCodeWindow("A", "class A {}")
+        main.NewCodeWindow("B", "class B {}")
+        Dim folder = TempFolder(), asked = 0, saved = 0
+        WithDialogs(Sub() main.MenuItemCloseAllDocument.PerformClick(),
+                    Sub(f)
+                        If TypeOf f Is FrmAskHowToDo Then
+                            asked += 1
+                            Press(f, "Yes to all")
+                        Else
+                            saved += 1
+                            Choose(f, Path.Combine(folder, saved & ".cs"))
+                        End If
+                    End Sub)
+        Assert.Equal(1, asked)
+        Assert.Equal({"class A {}", "class B {}"}, Directory.GetFiles(folder).OrderBy(Function(p) p).Select(Function(p) File.ReadAllText(p)))
+        Assert.False(ModGlobal.SaveAll)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>No to all closes every window unsaved, without a save dialog, after one question.</summary>
+    <Fact>
+    Public Sub NoToAllDiscardsEveryWindowAfterOneQuestion()
+        Dim main As New FrmMain
+        main.Show()
+        main.NewCodeWindow("A", "class A {}")
+        main.NewCodeWindow("B", "class B {}")
+        Dim seen As New List(Of Form)
+        WithDialogs(Sub() main.MenuItemCloseAllDocument.PerformClick(),
+                    Sub(f)
+                        seen.Add(f)
+                        If TypeOf f Is FrmAskHowToDo Then Press(f, "No to all") Else f.Close()
+                    End Sub)
+        Assert.IsType(Of FrmAskHowToDo)(seen.Single())
+        Assert.Empty(main.MdiChildren)
+        Assert.False(ModGlobal.DiscardAll)
+        main.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,50 @@
+Imports GALMETIA
+
+Public Class ProjectInfoTests
+    ''' <summary>Job 6: the SP Class Prefix row goes through the prefix dialog into the project.</summary>
+    <Fact>
+    Public Sub PrefixRowIsUpdatedThroughItsDialog()
+        Dim main As New FrmMain
+        main.Show()
+        Dim project = NewProject(TempFolder())
+        main.UC_MAIN_ProjectInfo1.SetWELDETOProject(project, main)
+        main.UC_MAIN_ProjectInfo1.DataGrid1.CurrentRowIndex = 7
+        WithDialogs(Sub() main.UC_MAIN_ProjectInfo1.ButUpdate.PerformClick(),
+                    Sub(f)
+                        Dim d = CType(f, FrmUC_Main_PropertyUpdateForTBSPPrefix)
+                        Assert.True(d.ChkNewPrefix.Checked)
+                        Assert.Equal("Sp", d.TxtNewSetting.Text)
+                        d.TxtNewSetting.Text = "Proc"
+                        Press(d, "Save")
+                    End Sub)
+        Assert.True(project.ProjectInfo.AddSpPrefix)
+        Assert.Equal("Proc", project.ProjectInfo.SpPrefix)
+        Assert.True(main.WELDETOProjectModified)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Turning a prefix off stores the "(none)" marker, and an empty prefix that stays on is refused.</summary>
+    <Fact>
+    Public Sub PrefixTurnedOffOrLeftEmpty()
+        Dim main As New FrmMain
+        main.Show()
+        Dim project = NewProject(TempFolder())
+        main.UC_MAIN_ProjectInfo1.SetWELDETOProject(project, main)
+        main.UC_MAIN_ProjectInfo1.DataGrid1.CurrentRowIndex = 7
+        Messages.Clear()
+        WithDialogs(Sub() main.UC_MAIN_ProjectInfo1.ButUpdate.PerformClick(),
+                    Sub(f)
+                        If IsMessageBox(f) Then Press(f, "OK") : Return
+                        Dim d = CType(f, FrmUC_Main_PropertyUpdateForTBSPPrefix)
+                        d.TxtNewSetting.Text = ""
+                        Press(d, "Save")
+                        Assert.True(d.Visible)
+                        d.ChkNewPrefix.Checked = False
+                        Press(d, "Save")
+                    End Sub)
+        Assert.Equal("The value of new setting can not be empty!", Messages.Single())
+        Assert.False(project.ProjectInfo.AddSpPrefix)
+        Assert.Equal("", project.ProjectInfo.SpPrefix)
+        main.Dispose()
+    End Sub
+End Class
