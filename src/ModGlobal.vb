@@ -8,7 +8,7 @@ Friend Module ModGlobal
     Public _MinorVersion As String = "0"
     Public _RevVersion As String = " (Build:2021/3/8)"
     Public _ProjectFullName As String = "Obbligato " + _MajorVersion + "." + _MinorVersion + "." + _RevVersion
-    Public _TemplatePassword As String = "<TEMPLATE_PASSWORD>"
+    Public _TemplatePassword As String = "Gm8Tpl21"
 
     Public Sub ErrMsg(ByVal msg As String)
         MsgBox(msg, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, _ProjectName + " v." + _MajorVersion + "." + _MinorVersion + "." + _RevVersion)

@@ -23,3 +23,19 @@ Public Module Fixtures
         Return d
     End Function
 End Module
+
+Public Module Folders
+    ''' <summary>The _Template folder beside the running exe, where the program reads its templates.</summary>
+    Public Function TemplateFolder() As String
+        Return Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "_Template")
+    End Function
+
+    ''' <summary>A folder of the repository, found upwards from the tests' folder.</summary>
+    Public Function RepoFolder(ByVal name As String) As String
+        Dim d = New DirectoryInfo(Path.GetDirectoryName(Application.ExecutablePath))
+        Do Until Directory.Exists(Path.Combine(d.FullName, name))
+            d = d.Parent
+        Loop
+        Return Path.Combine(d.FullName, name)
+    End Function
+End Module

@@ -1,10 +1,9 @@
 Public Class StartTests
-    ''' <summary>Job 1: without its templates beside the exe the program names the missing one and stops.</summary>
+    ''' <summary>Job 1: without one of its templates beside the exe the program names it and stops.</summary>
     <Fact>
-    Public Sub RefusesToStartWithoutTemplates()
-        Dim templates = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "_Template")
-        Dim aside = templates & ".aside"
-        If Directory.Exists(templates) Then Directory.Move(templates, aside)
+    Public Sub RefusesToStartWithoutATemplate()
+        Dim template = Path.Combine(TemplateFolder(), "Template_SQL.enc")
+        File.Move(template, template & ".aside")
         Try
             Messages.Clear()
             ' The program's own thread, as at a start: Application.Exit ends that thread's loop.
@@ -14,10 +13,10 @@ Public Class StartTests
             program.Join()
             ' Mono posts Exit's quit message to its first UI thread's queue; take it from there.
             Application.DoEvents()
-            Assert.Contains("BASE class generator (VB.NET)", Messages.Single())
+            Assert.Contains("template for SQL server", Messages.Single())
             Assert.Empty(Application.OpenForms)
         Finally
-            If Directory.Exists(aside) Then Directory.Move(aside, templates)
+            File.Move(template & ".aside", template)
         End Try
     End Sub
 End Class
