@@ -5,13 +5,13 @@ Public Class StartTests
         Dim template = Path.Combine(TemplateFolder(), "Template_SQL.enc")
         File.Move(template, template & ".aside")
         Try
+            ' At a start no other window is open.
+            For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Dispose()
+            Next
             Messages.Clear()
-            ' The program's own thread, as at a start: Application.Exit ends that thread's loop.
-            Dim program As New Threading.Thread(Sub() WithMessages(Sub() GALMETIA.ModMain.WELDETOStart()))
-            program.SetApartmentState(Threading.ApartmentState.STA)
-            program.Start()
-            program.Join()
-            ' Mono posts Exit's quit message to its first UI thread's queue; take it from there.
+            WithMessages(Sub() GALMETIA.ModMain.WELDETOStart())
+            ' Mono's Application.Exit posts a quit message to the first UI thread; take it from there.
             Application.DoEvents()
             Assert.Contains("template for SQL server", Messages.Single())
             Assert.Empty(Application.OpenForms)

@@ -13,6 +13,7 @@ Public Module Ui
     ''' <summary>Runs act; answer gets each form that opens meanwhile, once it is shown.</summary>
     Public Sub WithDialogs(ByVal act As Action, ByVal answer As Action(Of Form))
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim failures As New List(Of Exception)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -21,7 +22,14 @@ Public Module Ui
                                            ' Answered from the message loop, not from this tick, so that a
                                            ' window which the answer opens in turn is answered too.
                                            Dim shown = f
-                                           f.BeginInvoke(New MethodInvoker(Sub() answer(shown)))
+                                           f.BeginInvoke(New MethodInvoker(Sub()
+                                                                               Try
+                                                                                   answer(shown)
+                                                                               Catch ex As Exception
+                                                                                   failures.Add(ex)
+                                                                                   shown.Close()
+                                                                               End Try
+                                                                           End Sub))
                                            Exit For
                                        End If
                                    Next
@@ -33,6 +41,8 @@ Public Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
+        ' A failed answer closes its window, so that the action ends, and fails the test here.
+        If failures.Count > 0 Then Throw New Exception("A window was not answered: " & failures(0).Message, failures(0))
     End Sub
 
     ''' <summary>Answers every message box with OK or Yes and leaves other forms open.</summary>
