@@ -41,6 +41,8 @@ Public Class FrmMain
 
         CodeFrm.MdiParent = Me
         CodeFrm.Show()
+        CodeFrm.m_ConnStr = objProject.ConnectionProfile.GetConnectionString()
+        CodeFrm.SetStoredProcedure(spName)
 
         AddHandler MiCode.Click, AddressOf MenuHandler
 
@@ -146,7 +148,8 @@ Public Class FrmMain
 
 
     Private Sub FrmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ExitApp()
+        ' Closing the main window ends the program; Application.Exit here would raise Closing again.
+        CloseWELDETOProject()
     End Sub
 
     Private Sub MenuItemNewTableClass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -204,6 +207,10 @@ Public Class FrmMain
                 spClassWizard.ShowDialog()
             Case "OpenProfile"
                 OpenWELDETOClassProfile()
+            Case "BuildProjectCSC"
+                Dim buildDlg As New FrmBuildProjectForCSC
+                buildDlg.SetWELDETOProject(objProject)
+                buildDlg.ShowDialog()
 
             Case Else
         End Select
@@ -540,6 +547,10 @@ Public Class FrmMain
 
     Private Sub MenuItemOpenWELDETOProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemOpenWELDETOProject.Click
         OpenWELDETOProject()
+    End Sub
+
+    Private Sub MenuItemSaveWELDETOProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSaveWELDETOProject.Click
+        If ToolBarButtonSaveProject.Enabled Then ToolBar1_ButtonClick(ToolBar1, New ToolBarButtonClickEventArgs(ToolBarButtonSaveProject))
     End Sub
 
     Private Sub MenuItemCloseWELDETOProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemCloseWELDETOProject.Click

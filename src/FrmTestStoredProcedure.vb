@@ -19,10 +19,10 @@ Public Class FrmTestStoredProcedure
     End Sub
 
     ''' <summary>
-    ''' SetStoredProcedure connects with this string, not with the designer's SqlConnection1.
+    ''' SetStoredProcedure connects with this string, the open project's connection that FrmMain
+    ''' hands in, not with the designer's SqlConnection1.
     ''' </summary>
-    Private m_ConnStr As String = "data source=.;initial catalog=Obbligato;integrated security=SSPI;persist security info=False" & _
-    ";workstation id=devbox.example;packet size=4096"
+    Friend m_ConnStr As String
 
 
     ' Class access method.
@@ -118,6 +118,8 @@ Public Class FrmTestStoredProcedure
             While myReader.Read
                 myMsgPara = New UC_SP_MessageField
                 myMsgPara.lblName.Text = Convert.ToString(myReader("SP_name"))
+                myMsgPara.Top = Panel2.Controls.Count * myMsgPara.Height
+                Panel2.Controls.Add(myMsgPara)
             End While
 
             myReader.Close()

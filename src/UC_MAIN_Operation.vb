@@ -44,4 +44,10 @@ Public Class UC_MAIN_Operation
 
     End Sub
 
+    Private Sub ButBuild_Click(sender As Object, e As EventArgs) Handles ButBuild.Click
+        Dim buildDlg As New FrmBuildProjectForCSC
+        buildDlg.SetWELDETOProject(oProject)
+        buildDlg.ShowDialog()
+    End Sub
+
 End Class

@@ -12,10 +12,14 @@ Public Class ServerTests
     ''' <summary>Job 3: Open Project, as File > Open Project does it, with the main window shown.</summary>
     Friend Shared Function OpenProject(ByVal project As WELDETOProject) As FrmMain
         WithMessages(Sub() project.Write())
+        Return OpenProject(project.ProjectInfo.ProjectFileLocation)
+    End Function
+
+    Friend Shared Function OpenProject(ByVal file As String) As FrmMain
         Dim main As New FrmMain
         main.Show()
         WithDialogs(Sub() main.MenuItemOpenWELDETOProject.PerformClick(),
-                    Sub(f) If IsMessageBox(f) Then Press(f, "OK") Else Choose(f, project.ProjectInfo.ProjectFileLocation))
+                    Sub(f) If IsMessageBox(f) Then Press(f, "OK") Else Choose(f, file))
         Return main
     End Function
 

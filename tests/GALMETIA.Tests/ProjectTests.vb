@@ -1,0 +1,93 @@
+Imports GALMETIA
+
+''' <summary>The main window's project jobs: save, build, test a procedure, close and exit.</summary>
+<Collection("Server")>
+Public Class ProjectTests
+    Private ReadOnly server As StandIn
+
+    Public Sub New(ByVal server As StandIn)
+        Me.server = server
+    End Sub
+
+    ''' <summary>Job 12: the toolbar's Build. C# and the Operation tab's Build Project open the build dialog on the project.</summary>
+    <Fact>
+    Public Sub BuildButtonsOpenTheBuildDialog()
+        Dim project = server.Project()
+        Dim main = ServerTests.OpenProject(project)
+        Dim shown As New List(Of String())
+        Dim read = Sub(f As Form)
+                       Dim d = CType(f, FrmBuildProjectForCSC)
+                       shown.Add({d.TxtAsmTitle.Text, d.TxtAsmVersion.Text, d.TxtAsmDescription.Text, d.TxtDllLocation.Text, d.TxtCSCLocation.Text})
+                       d.ButCancel.PerformClick()
+                   End Sub
+        WithDialogs(Sub() Invoke(main, "ToolBar1_ButtonClick", main.ToolBar1, New ToolBarButtonClickEventArgs(main.ToolBarButtonBuildProjectCSC)), read)
+        main.TabControl1.SelectedTab = main.TabPageOperation
+        WithDialogs(Sub() main.UC_MAIN_Operation1.ButBuild.PerformClick(), read)
+        Dim info = project.ProjectInfo
+        Dim expected = {info.AsmTitle, info.AsmVersion, info.AsmDescription, info.DllOutputLocation, info.CSCLocation}
+        Assert.Equal({expected, expected}, shown)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Job 4: File > Save Project (Ctrl+S) writes the .opx and clears the caption's star.</summary>
+    <Fact>
+    Public Sub FileSaveProjectWritesTheProject()
+        Dim project = server.Project()
+        Dim main = ServerTests.OpenProject(project)
+        ServerTests.Opened(main).ProjectInfo.AsmDescription = "changed"
+        main.WELDETOProjectModified = True
+        Assert.EndsWith("*", main.Text)
+        Messages.Clear()
+        WithMessages(Sub() main.MenuItemSaveWELDETOProject.PerformClick())
+        Assert.Equal({"Project saved!"}, Messages)
+        Assert.False(main.Text.EndsWith("*"))
+        Dim saved = ServerTests.OpenProject(project.ProjectInfo.ProjectFileLocation)
+        Assert.Equal("changed", ServerTests.Opened(saved).ProjectInfo.AsmDescription)
+        main.Dispose()
+        saved.Dispose()
+    End Sub
+
+    ''' <summary>Job 9: Execute shows the procedure's name, description with its result kind, and a field per parameter.</summary>
+    <Fact>
+    Public Sub ExecuteShowsTheProcedureAndItsParameters()
+        Dim main = ServerTests.OpenProject(server.Project())
+        Dim view = main.UC_MAIN_StoredProecdureView1
+        view.TreeView1.SelectedNode = view.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Order_list")
+        view.MenuItemExecute.PerformClick()
+        Dim window = main.MdiChildren.OfType(Of FrmTestStoredProcedure)().Single()
+        Assert.Equal("Order_list", window.TxtSpName.Text)
+        Assert.Equal("Lists the orders (RECORDSET)", window.TxtSpInfo.Text)
+        Assert.Equal({"@CustomerId", "@Since"}, window.Panel2.Controls.OfType(Of UC_SP_MessageField)().OrderBy(Function(c) c.Top).Select(Function(c) c.lblName.Text))
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Job 5: File > Exit, or the close box, asks to save a modified project, saves it on Yes, and the program ends.</summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ExitSavesTheModifiedProjectAndEnds(ByVal fileExit As Boolean)
+        Dim project = server.Project()
+        WithMessages(Sub() project.Write())
+        Dim file = project.ProjectInfo.ProjectFileLocation
+        Dim asked As New List(Of String)
+        WithDialogs(Sub() ModMain.WELDETOStart(),
+                    Sub(f)
+                        If TypeOf f Is FrmMain Then
+                            Dim main = CType(f, FrmMain)
+                            WithDialogs(Sub() main.MenuItemOpenWELDETOProject.PerformClick(), Sub(d) Choose(d, file))
+                            ServerTests.Opened(main).ProjectInfo.AsmTitle = "Closed"
+                            main.WELDETOProjectModified = True
+                            If fileExit Then main.MenuItemExit.PerformClick() Else main.Close()
+                        ElseIf IsMessageBox(f) Then
+                            asked.Add(MessageText(f))
+                            Press(f, "Yes")
+                        End If
+                    End Sub)
+        Application.DoEvents()
+        Assert.Equal({"Shop has been changed! Save it?"}, asked)
+        Assert.Empty(Application.OpenForms.OfType(Of FrmMain)())
+        Dim reopened = ServerTests.OpenProject(file)
+        Assert.Equal("Closed", ServerTests.Opened(reopened).ProjectInfo.AsmTitle)
+        reopened.Dispose()
+    End Sub
+End Class
