@@ -16,6 +16,7 @@ Public Class HelpTests
         Assert.True(releases > 2)
         Assert.Equal("Version History of " & GALMETIA.ClsHistory.GetHistory()(1).strDate, caption)
         Assert.True(notes > 0)
+        main.Dispose()
     End Sub
 
     ''' <summary>Job 15: About names the program and its version and closes with OK.</summary>
@@ -30,5 +31,6 @@ Public Class HelpTests
                     End Sub)
         Assert.Contains(GALMETIA.ModGlobal._ProjectName, shown)
         Assert.Contains(GALMETIA.ModGlobal._MajorVersion & "." & GALMETIA.ModGlobal._MinorVersion, shown)
+        main.Dispose()
     End Sub
 End Class
