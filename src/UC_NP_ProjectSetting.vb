@@ -1,7 +1,8 @@
 Imports System.IO
 Public Class UC_NP_ProjectSetting
 
-    Private DefaultLocation As String = "C:\WELDETO_Projects"
+    ' Where there are no drive letters, the projects folder is in the user's home.
+    Private DefaultLocation As String = If(Path.DirectorySeparatorChar = "\"c, "C:\WELDETO_Projects", Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "WELDETO_Projects"))
     Private DefaultProjectName As String = "MyProject"
 
     Private Sub ButBrowseProjectFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButBrowseProjectFile.Click
@@ -30,9 +31,9 @@ Public Class UC_NP_ProjectSetting
     ''' </summary>
     Private Sub UpdateProjectInfo()
         TxtProjectName.Text = DefaultProjectName
-        TxtProjectLocation.Text = DefaultLocation & "\" & DefaultProjectName & ".opx"
-        TxtDllLocation.Text = DefaultLocation & "\bin\" & DefaultProjectName & ".dll"
-        TxtDOCLocation.Text = DefaultLocation & "\doc\" & DefaultProjectName & ".xml"
+        TxtProjectLocation.Text = Path.Combine(DefaultLocation, DefaultProjectName & ".opx")
+        TxtDllLocation.Text = Path.Combine(DefaultLocation, "bin", DefaultProjectName & ".dll")
+        TxtDOCLocation.Text = Path.Combine(DefaultLocation, "doc", DefaultProjectName & ".xml")
 
         ' Title, version and description are reset on every call, so any edit to them is replaced
         ' when the name changes or a file is browsed.
