@@ -44,3 +44,29 @@ Public Class CodeWindowTests
         main.Dispose()
     End Sub
 End Class
+
+Public Class CodeWindowJobTests
+    ''' <summary>Job 11: Copy, Save (the caption drops its star) and the Windows menu on every code window.</summary>
+    <Fact>
+    Public Sub CopySaveAndTheWindowsMenu()
+        Dim main As New FrmMain
+        main.Show()
+        main.NewCodeWindow("A", "class A {}")
+        main.NewCodeWindow("B", "class B {}")
+        Dim a = main.MdiChildren.OfType(Of FrmClsResult)().First(Function(w) w.Text.StartsWith("A"))
+        a.ButCopy.PerformClick()
+        Assert.Equal("class A {}", Clipboard.GetText())
+        Assert.Equal("A * [Not Saved Yet]", a.Text)
+        Dim file = Path.Combine(TempFolder(), "A.vb")
+        WithDialogs(Sub() a.Button1.PerformClick(), Sub(f) Choose(f, file))
+        Assert.Equal("class A {}", IO.File.ReadAllText(file))
+        Assert.Equal("A [" & file & "]", a.Text)
+        main.MenuItemMinimizeAllDocument.PerformClick()
+        Assert.True(main.MdiChildren.All(Function(w) w.WindowState = FormWindowState.Minimized))
+        main.MenuItemShowAllDocument.PerformClick()
+        Assert.True(main.MdiChildren.All(Function(w) w.WindowState = FormWindowState.Normal))
+        WithDialogs(Sub() main.MenuItemCloseAllDocument.PerformClick(), Sub(f) Press(f, "No"))
+        Assert.Empty(main.MdiChildren)
+        main.Dispose()
+    End Sub
+End Class

@@ -13,11 +13,12 @@ Public Module Ui
     ''' <summary>Runs act; answer gets each form that opens meanwhile, once it is shown.</summary>
     Public Sub WithDialogs(ByVal act As Action, ByVal answer As Action(Of Form))
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim failures As New List(Of Exception)
+        Dim failures As New List(Of Exception), seen As New List(Of Form)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Visible AndAlso before.Add(f) Then
+                                           seen.Add(f)
                                            If IsMessageBox(f) Then Messages.Add(MessageText(f))
                                            ' Answered from the message loop, not from this tick, so that a
                                            ' window which the answer opens in turn is answered too.
@@ -41,6 +42,11 @@ Public Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
+        ' Closed dialogs are disposed now: Mono's finalizer of a form whose owner is already gone
+        ' throws on the finalizer thread and ends the process.
+        For Each f In seen.Where(Function(x) Not x.IsDisposed AndAlso Not x.Visible)
+            f.Dispose()
+        Next
         ' A failed answer closes its window, so that the action ends, and fails the test here.
         If failures.Count > 0 Then Throw New Exception("A window was not answered: " & failures(0).Message, failures(0))
     End Sub

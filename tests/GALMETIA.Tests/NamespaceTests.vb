@@ -1,0 +1,123 @@
+Imports GALMETIA
+
+''' <summary>Job 10: the Namespace tab.</summary>
+<Collection("Server")>
+Public Class NamespaceTests
+    Private ReadOnly server As StandIn
+
+    Public Sub New(ByVal server As StandIn)
+        Me.server = server
+    End Sub
+
+    Private Shared Function Opened(ByVal server As StandIn) As FrmMain
+        Dim main = ServerTests.OpenProject(server.Project())
+        main.TabControl1.SelectedTab = main.TabPageNamespaceInfo
+        Return main
+    End Function
+
+    Private Shared Sub SelectNode(ByVal main As FrmMain, ByVal text As String)
+        Dim tree = main.UC_MAIN_NamespaceProfile1.TreeView1
+        Dim all = New List(Of TreeNode)
+        Dim walk As Action(Of TreeNodeCollection) = Sub(nodes)
+                                                        For Each n As TreeNode In nodes
+                                                            all.Add(n) : walk(n.Nodes)
+                                                        Next
+                                                    End Sub
+        walk(tree.Nodes)
+        tree.SelectedNode = all.First(Function(n) n.Text = text)
+    End Sub
+
+    ''' <summary>Types a name into the namespace dialog and saves, answering any message.</summary>
+    Private Shared Sub NamespaceDialog(ByVal button As Button, ByVal ParamArray names() As String)
+        Dim typed = 0
+        WithDialogs(Sub() button.PerformClick(),
+                    Sub(f)
+                        If IsMessageBox(f) Then Press(f, "OK", "Yes") : Return
+                        Dim d = CType(f, FrmUC_Main_Namespace_AddNamespace)
+                        For Each name In names
+                            d.TxtNamespace.Text = name
+                            Press(d, "Save")
+                        Next
+                        If d.Visible Then Press(d, "Cancel")
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddRenameAndDeleteNamespacesAndClasses()
+        Dim main = Opened(server)
+        Dim root = ServerTests.Opened(main).NamespaceProfile.RootNamespace
+        Dim tab = main.UC_MAIN_NamespaceProfile1
+        Dim children = Function() root.ChildNamespace.Cast(Of WELDETONamespace)().Select(Function(n) n.NamespaceName).ToArray()
+        Messages.Clear()
+        NamespaceDialog(tab.ButAddNamespace, "Billing.Old", "Billing")
+        Assert.Equal({"The name of namespace is not validate!"}, Messages)
+        Assert.Equal({"Orders", "Billing"}, children())
+        Messages.Clear()
+        SelectNode(main, "[Shop]")
+        NamespaceDialog(tab.ButAddNamespace, "Orders")
+        Assert.Equal({"The namespace is already exist!"}, Messages)
+        Assert.Equal({"Orders", "Billing"}, children())
+        SelectNode(main, "[Billing]")
+        NamespaceDialog(tab.ButRenameNamespace, "Invoices")
+        Assert.Equal({"Orders", "Invoices"}, children())
+        SelectNode(main, "[Invoices]")
+        NamespaceDialog(tab.ButRemoveClass)
+        Assert.Equal({"Orders"}, children())
+        SelectNode(main, "[Shop]")
+        ServerTests.DoubleClick(main, "Order_add")
+        SelectNode(main, "SpOrder_add")
+        NamespaceDialog(tab.ButRemoveClass)
+        Assert.Null(root.FindSPinTree("Order_add"))
+        Assert.True(main.WELDETOProjectModified)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Update Project re-reads every procedure whose schema version changed.</summary>
+    <Fact>
+    Public Sub UpdateProjectRereadsChangedProcedures()
+        Dim main = Opened(server)
+        ServerTests.DoubleClick(main, "Order_add")
+        ServerTests.DoubleClick(main, "Order_count")
+        Try
+            server.SetSchemaVersion("Order_add", "5")
+            Messages.Clear()
+            WithMessages(Sub() main.UC_MAIN_NamespaceProfile1.butUpdate.PerformClick())
+            Assert.Equal({"Update success!"}, Messages)
+            Dim root = ServerTests.Opened(main).NamespaceProfile.RootNamespace
+            Assert.Equal("5", root.FindSPinTree("Order_add").TimeStamp)
+            Assert.Equal("1", root.FindSPinTree("Order_count").TimeStamp)
+        Finally
+            server.SetSchemaVersion("Order_add", "1")
+            main.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>GEN C# Code and GEN Web API open code windows with the classes of the project's procedures.</summary>
+    <Fact>
+    Public Sub GenerateButtonsOpenCodeWindows()
+        Dim main = Opened(server)
+        ServerTests.DoubleClick(main, "Order_list")
+        main.UC_MAIN_NamespaceProfile1.ButToCode_CS.PerformClick()
+        main.UC_MAIN_NamespaceProfile1.ButToCode_API.PerformClick()
+        Dim windows = main.MdiChildren.OfType(Of FrmClsResult)().ToDictionary(Function(w) w.Text.Split(" "c)(0) & If(w.Text.Contains("WEB"), "API", ""))
+        Assert.Contains("public sealed class SpOrder_list", windows("All").RichTextBox1.Text)
+        Assert.Contains("public sealed class DataProvider", windows("All").RichTextBox1.Text)
+        Assert.Contains("Order_list(", windows("ObbligatoAPI").RichTextBox1.Text)
+        SaveAll = True
+        DiscardAll = True
+        main.Dispose()
+        SaveAll = False
+        DiscardAll = False
+    End Sub
+
+    ''' <summary>GEN JAR Lib's first step: a Java source per procedure, in a folder per package.</summary>
+    <Fact>
+    Public Sub JavaSourcesAreWrittenPerPackage()
+        Dim folder = TempFolder()
+        Dim project = TemplateTests.ProjectWithEveryKind()
+        Call New GenerateCode_Java_ForAll(project, 4).ToCode(folder)
+        Dim written = Directory.GetFiles(folder, "*.java", SearchOption.AllDirectories).Select(Function(f) f.Substring(folder.Length).Replace("\", "/")).OrderBy(Function(f) f, StringComparer.Ordinal)
+        Assert.Equal({"/shop/Order_Count.java", "/shop/orders/Order_Add.java", "/shop/orders/archive/Order_All.java", "/shop/orders/archive/Order_List.java"}, written)
+        Assert.StartsWith("package shop.orders.archive;", File.ReadAllText(Path.Combine(folder, "shop", "orders", "archive", "Order_List.java")))
+    End Sub
+End Class
