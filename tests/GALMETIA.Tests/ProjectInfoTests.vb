@@ -48,3 +48,30 @@ Public Class ProjectInfoTests
         main.Dispose()
     End Sub
 End Class
+
+Public Class ProjectInfoVersionTests
+    ''' <summary>Job 6: a plain setting; the assembly version needs four numeric parts.</summary>
+    <Fact>
+    Public Sub AssemblyVersionNeedsFourParts()
+        Dim main As New FrmMain
+        main.Show()
+        Dim project = NewProject(TempFolder())
+        main.UC_MAIN_ProjectInfo1.SetWELDETOProject(project, main)
+        main.UC_MAIN_ProjectInfo1.DataGrid1.CurrentRowIndex = 9
+        Messages.Clear()
+        WithDialogs(Sub() main.UC_MAIN_ProjectInfo1.ButUpdate.PerformClick(),
+                    Sub(f)
+                        If IsMessageBox(f) Then Press(f, "OK") : Return
+                        Dim d = CType(f, FrmUC_Main_PropertyUpdate)
+                        d.TxtNewSetting.Text = "1.2.3"
+                        Press(d, "Save")
+                        Assert.True(d.Visible)
+                        d.TxtNewSetting.Text = "1.2.3.4"
+                        Press(d, "Save")
+                    End Sub)
+        Assert.StartsWith("You version number is not validate.", Messages.Single())
+        Assert.Equal("1.2.3.4", project.ProjectInfo.AsmVersion)
+        Assert.True(main.WELDETOProjectModified)
+        main.Dispose()
+    End Sub
+End Class

@@ -91,3 +91,46 @@ Public Class ProjectTests
         reopened.Dispose()
     End Sub
 End Class
+
+<Collection("Server")>
+Public Class ProjectFileTests
+    Private ReadOnly server As StandIn
+
+    Public Sub New(ByVal server As StandIn)
+        Me.server = server
+    End Sub
+
+    ''' <summary>Job 3: a project file found elsewhere than it was saved is re-based there and marked modified.</summary>
+    <Fact>
+    Public Sub MovedProjectIsRebasedAndModified()
+        Dim project = server.Project()
+        WithMessages(Sub() project.Write())
+        Dim moved = Path.Combine(TempFolder(), "Moved.opx")
+        File.Copy(project.ProjectInfo.ProjectFileLocation, moved)
+        Dim main = ServerTests.OpenProject(moved)
+        Dim info = ServerTests.Opened(main).ProjectInfo
+        Assert.Equal(moved, info.ProjectFileLocation)
+        Dim folder = Path.GetDirectoryName(moved)
+        Assert.Equal(Path.Combine(folder, "bin", "Moved.dll"), info.DllOutputLocation.Replace("\", "/"))
+        Assert.Equal(Path.Combine(folder, "doc", "Moved.xml"), info.DocumentLocation.Replace("\", "/"))
+        Assert.EndsWith(moved & "*", main.Text)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Job 5: Close Project asks to save a modified project and Yes writes it.</summary>
+    <Fact>
+    Public Sub CloseProjectAsksAndSaves()
+        Dim project = server.Project()
+        Dim main = ServerTests.OpenProject(project)
+        ServerTests.Opened(main).ProjectInfo.AsmTitle = "Kept"
+        main.WELDETOProjectModified = True
+        Messages.Clear()
+        WithMessages(Sub() main.MenuItemCloseWELDETOProject.PerformClick())
+        Assert.Equal({"Shop has been changed! Save it?"}, Messages)
+        Assert.False(main.ToolBarButtonSaveProject.Enabled)
+        main.Dispose()
+        Dim reopened = ServerTests.OpenProject(project.ProjectInfo.ProjectFileLocation)
+        Assert.Equal("Kept", ServerTests.Opened(reopened).ProjectInfo.AsmTitle)
+        reopened.Dispose()
+    End Sub
+End Class

@@ -135,6 +135,29 @@ Public Class ServerTests
         main.Dispose()
     End Sub
 
+    ''' <summary>Job 7: Update applies the profile only when its connection opens, and reloads the S.Procedure panel.</summary>
+    <Fact>
+    Public Sub UpdateAppliesOnlyAWorkingConnection()
+        Dim main = OpenProject(server.Project())
+        main.TabControl1.SelectedTab = main.TabPageSQLInfo
+        Dim tab = main.UC_MAIN_ConnectionProfile1
+        tab.lstDatabase.SelectedItem = "Archive"
+        tab.TxtPassword.Text = "wrong"
+        Messages.Clear()
+        WithMessages(Sub() tab.ButUpdate.PerformClick())
+        Assert.Equal("The new setting can not be applied! Because of connection failure.", Messages.Last())
+        Assert.Equal("Shop", Opened(main).ConnectionProfile.InitialCatalog)
+        tab.TxtPassword.Text = StandIn.Password
+        tab.ButRefreshDatabase.PerformClick()
+        tab.lstDatabase.SelectedItem = "Archive"
+        Messages.Clear()
+        WithMessages(Sub() tab.ButUpdate.PerformClick())
+        Assert.Equal({"Connection Profile is updated.. "}, Messages)
+        Assert.Equal("Archive", Opened(main).ConnectionProfile.InitialCatalog)
+        Assert.Empty(main.UC_MAIN_StoredProecdureView1.TreeView1.Nodes(0).Nodes)
+        main.Dispose()
+    End Sub
+
     ''' <summary>Job 2: the wizard's SQL step lists the server's databases.</summary>
     <Fact>
     Public Sub WizardSqlStepListsTheDatabases()
