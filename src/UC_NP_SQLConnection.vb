@@ -9,5 +9,12 @@ Public Class UC_NP_SQLConnection
         MyBase.New()
         ButUpdate.Visible = False
         Me.Enabled = True
+        ' The wizard's step is wide and low: the database list and its buttons go to a second column.
+        Me.Size = New System.Drawing.Size(650, 330)
+        Label5.Location = New System.Drawing.Point(300, 10)
+        lstDatabase.Location = New System.Drawing.Point(300, 30)
+        ButRefreshDatabase.Location = New System.Drawing.Point(300, 150)
+        ButTestConnection.Location = New System.Drawing.Point(300, 185)
+        TxtConnStr.Location = New System.Drawing.Point(45, 160)
     End Sub
 End Class
