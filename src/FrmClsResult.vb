@@ -78,6 +78,7 @@ Public Class FrmClsResult
                     If frmHand.Yes Then
                         SaveFile()
                     End If
+                    frmHand.Dispose()
                 End If
             End If
         End If

@@ -158,6 +158,7 @@ Public Class FrmMain
         wizard = New FrmNewTableClassWizard
         wizard.SetParent(Me)
         wizard.ShowDialog()
+        wizard.Dispose()
 
     End Sub
 
@@ -174,6 +175,7 @@ Public Class FrmMain
                 Else
                     OpenWELDETOProject(ProjectDlg.ProjectFileLocation)
                 End If
+                ProjectDlg.Dispose()
 
             Case "OpenProject"
                 OpenWELDETOProject()
@@ -200,17 +202,20 @@ Public Class FrmMain
                 tableClassWizard = New FrmNewTableClassWizard
                 tableClassWizard.SetParent(Me)
                 tableClassWizard.ShowDialog()
+                tableClassWizard.Dispose()
             Case "NewSpClass"
                 Dim spClassWizard As FrmNewSPClassWizard
                 spClassWizard = New FrmNewSPClassWizard
                 spClassWizard.SetParent(Me)
                 spClassWizard.ShowDialog()
+                spClassWizard.Dispose()
             Case "OpenProfile"
                 OpenWELDETOClassProfile()
             Case "BuildProjectCSC"
                 Dim buildDlg As New FrmBuildProjectForCSC
                 buildDlg.SetWELDETOProject(objProject)
                 buildDlg.ShowDialog()
+                buildDlg.Dispose()
 
             Case Else
         End Select
@@ -220,12 +225,14 @@ Public Class FrmMain
         Dim AboutDlg As FrmAbout
         AboutDlg = New FrmAbout
         AboutDlg.ShowDialog()
+        AboutDlg.Dispose()
     End Sub
 
     Private Sub MenuItemVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemVersion.Click
         Dim _historyDlg As FrmHistory
         _historyDlg = New FrmHistory
         _historyDlg.ShowDialog()
+        _historyDlg.Dispose()
     End Sub
 
     Private Sub MenuItemGenerateWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemGenerateWindow.Click
@@ -275,6 +282,7 @@ Public Class FrmMain
 
         wizard.SetParent(Me)
         wizard.ShowDialog()
+        wizard.Dispose()
     End Sub
 
     Private Sub OpenWELDETOClassProfile()
@@ -304,6 +312,7 @@ Public Class FrmMain
                     wizard.OpenFromFile(classProfile)
                     wizard.SetParent(Me)
                     wizard.ShowDialog()
+                    wizard.Dispose()
                 ElseIf classProfile.ClassProfileType = WELDETOClassProfile.WELDETOClassProfileType.STORED_PROCEDURE Then
                     Dim wizard As FrmNewSPClassWizard
                     wizard = New FrmNewSPClassWizard
@@ -311,6 +320,7 @@ Public Class FrmMain
                     wizard.OpenFromFile(classProfile)
                     wizard.SetParent(Me)
                     wizard.ShowDialog()
+                    wizard.Dispose()
                 Else
                     ErrMsg("Internal Error!")
                 End If
@@ -543,6 +553,7 @@ Public Class FrmMain
         Else
             OpenWELDETOProject(ProjectDlg.ProjectFileLocation)
         End If
+        ProjectDlg.Dispose()
     End Sub
 
     Private Sub MenuItemOpenWELDETOProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemOpenWELDETOProject.Click
@@ -560,29 +571,31 @@ Public Class FrmMain
     Private Sub MenuItemRefreshTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemRefreshTemplate.Click
 
         If Not Cyleno_Login Then
-            Dim loginDlg As FrmCylenoLogin
-            loginDlg = New FrmCylenoLogin
-            loginDlg.ShowDialog()
+            Using loginDlg As New FrmCylenoLogin
+                loginDlg.ShowDialog()
 
-            If loginDlg.ACTION = FrmCylenoLogin.USER_ACTION.CANCEL Then
-                Exit Sub
-            End If
+                If loginDlg.ACTION = FrmCylenoLogin.USER_ACTION.CANCEL Then
+                    Exit Sub
+                End If
 
-            If loginDlg.VERIFIED Then
-                Cyleno_Login = True
+                If loginDlg.VERIFIED Then
+                    Cyleno_Login = True
 
-                Dim tempDlg As FrmTemplateManagement
-                tempDlg = New FrmTemplateManagement
-                tempDlg.ShowDialog()
-            Else
-                ExclMsg("Don't try to guess it...")
+                    Dim tempDlg As FrmTemplateManagement
+                    tempDlg = New FrmTemplateManagement
+                    tempDlg.ShowDialog()
+                    tempDlg.Dispose()
+                Else
+                    ExclMsg("Don't try to guess it...")
 
-            End If
+                End If
+            End Using
         Else
 
             Dim tempDlg As FrmTemplateManagement
             tempDlg = New FrmTemplateManagement
             tempDlg.ShowDialog()
+            tempDlg.Dispose()
 
 
         End If

@@ -152,24 +152,25 @@ Public Class UC_MAIN_NamespaceProfile
     End Sub
 
     Private Sub ButAddNamespace_Click(sender As Object, e As EventArgs) Handles ButAddNamespace.Click
-        Dim frm As New FrmUC_Main_Namespace_AddNamespace
-        frm.ShowDialog()
+        Using frm As New FrmUC_Main_Namespace_AddNamespace
+            frm.ShowDialog()
 
-        If frm.SaveFlag Then
-            ' Duplicates are checked only among direct children of the current namespace, with a
-            ' case-sensitive comparison. The same name under a different parent is allowed.
-            For Each ns As WELDETONamespace In frmParent.GetCurrentNamespace.ChildNamespace
-                If ns.NamespaceName.Equals(frm.TxtNamespace.Text) Then
-                    ExclMsg("The namespace is already exist!")
-                    Exit Sub
-                End If
-            Next
-            Dim newNs As WELDETONamespace
-            newNs = New WELDETONamespace(frmParent.GetCurrentNamespace, frm.TxtNamespace.Text, frm.TxtDescription.Text)
-            frmParent.GetCurrentNamespace.AddNamespace(newNs)
-            frmParent.WELDETOProjectModified = True
-            UpdateWELDETOProject()
-        End If
+            If frm.SaveFlag Then
+                ' Duplicates are checked only among direct children of the current namespace, with a
+                ' case-sensitive comparison. The same name under a different parent is allowed.
+                For Each ns As WELDETONamespace In frmParent.GetCurrentNamespace.ChildNamespace
+                    If ns.NamespaceName.Equals(frm.TxtNamespace.Text) Then
+                        ExclMsg("The namespace is already exist!")
+                        Exit Sub
+                    End If
+                Next
+                Dim newNs As WELDETONamespace
+                newNs = New WELDETONamespace(frmParent.GetCurrentNamespace, frm.TxtNamespace.Text, frm.TxtDescription.Text)
+                frmParent.GetCurrentNamespace.AddNamespace(newNs)
+                frmParent.WELDETOProjectModified = True
+                UpdateWELDETOProject()
+            End If
+        End Using
     End Sub
 
     Private Sub ButRenameNamespace_Click(sender As Object, e As EventArgs) Handles ButRenameNamespace.Click
@@ -194,6 +195,7 @@ Public Class UC_MAIN_NamespaceProfile
                 ' the tree.
                 frmParent.UC_MAIN_StoredProecdureView1.SetWELDETOProject(oProject, frmParent)
             End If
+            frm.Dispose()
         End If
 
     End Sub

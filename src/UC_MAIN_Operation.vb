@@ -48,6 +48,7 @@ Public Class UC_MAIN_Operation
         Dim buildDlg As New FrmBuildProjectForCSC
         buildDlg.SetWELDETOProject(oProject)
         buildDlg.ShowDialog()
+        buildDlg.Dispose()
     End Sub
 
 End Class

@@ -301,6 +301,7 @@ Public Class UC_MAIN_ProjectInfo
                         DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = "(none)"
                     End If
                 End If
+                frmTB.Dispose()
             Case 7
 
                 '----- Store Procedure Prefix -----
@@ -319,6 +320,7 @@ Public Class UC_MAIN_ProjectInfo
                         DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = "(none)"
                     End If
                 End If
+                frmSP.Dispose()
             Case 8
 
                 '----- Assembly Title -----
@@ -347,6 +349,7 @@ Public Class UC_MAIN_ProjectInfo
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
         End Select
+        frm.Dispose()
 
         ' Runs after every click, including a cancelled dialog. oProject.ProjectInfo is replaced
         ' by a new object built from the grid rows.

@@ -72,6 +72,36 @@ Public Class NamespaceTests
         main.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' The program disposes the dialogs that it has read: collected later, none of them ends the
+    ''' process from the finalizer thread.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosedDialogsOutliveTheGarbageCollector()
+        Dim main = Opened(server)
+        Dim root = ServerTests.Opened(main).NamespaceProfile.RootNamespace
+        Dim tab = main.UC_MAIN_NamespaceProfile1
+        InMessageLoop(main, Sub()
+                                NamespaceDialog(tab.ButAddNamespace, "Orders")
+                                NamespaceDialog(tab.ButAddNamespace, "Billing")
+                                SelectNode(main, "[Billing]")
+                                NamespaceDialog(tab.ButRenameNamespace, "Invoices")
+                                main.TabControl1.SelectedTab = main.TabPageProjectInfo
+                                main.UC_MAIN_ProjectInfo1.DataGrid1.CurrentRowIndex = 7
+                                WithDialogs(Sub() main.UC_MAIN_ProjectInfo1.ButUpdate.PerformClick(), Sub(f) Press(f, "Save"))
+                            End Sub)
+        For i = 1 To 2
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            GC.Collect()
+        Next
+        main.TabControl1.SelectedTab = main.TabPageNamespaceInfo
+        SelectNode(main, "[Invoices]")
+        NamespaceDialog(tab.ButRemoveClass)
+        Assert.Equal({"Orders"}, root.ChildNamespace.Cast(Of WELDETONamespace)().Select(Function(n) n.NamespaceName))
+        main.Dispose()
+    End Sub
+
     ''' <summary>Update Project re-reads every procedure whose schema version changed.</summary>
     <Fact>
     Public Sub UpdateProjectRereadsChangedProcedures()

@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -13,12 +14,11 @@ Public Module Ui
     ''' <summary>Runs act; answer gets each form that opens meanwhile, once it is shown.</summary>
     Public Sub WithDialogs(ByVal act As Action, ByVal answer As Action(Of Form))
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim failures As New List(Of Exception), seen As New List(Of Form)
+        Dim failures As New List(Of Exception)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Visible AndAlso before.Add(f) Then
-                                           seen.Add(f)
                                            If IsMessageBox(f) Then Messages.Add(MessageText(f))
                                            ' Answered from the message loop, not from this tick, so that a
                                            ' window which the answer opens in turn is answered too.
@@ -42,13 +42,32 @@ Public Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
-        ' Closed dialogs are disposed now: Mono's finalizer of a form whose owner is already gone
-        ' throws on the finalizer thread and ends the process.
-        For Each f In seen.Where(Function(x) Not x.IsDisposed AndAlso Not x.Visible)
-            f.Dispose()
-        Next
         ' A failed answer closes its window, so that the action ends, and fails the test here.
         If failures.Count > 0 Then Throw New Exception("A window was not answered: " & failures(0).Message, failures(0))
+    End Sub
+
+    <DllImport("libX11")>
+    Private Function XSetInputFocus(ByVal display As IntPtr, ByVal window As IntPtr, ByVal revertTo As Integer, ByVal time As IntPtr) As Integer
+    End Function
+
+    ''' <summary>
+    ''' Runs act inside Application.Run with main holding the X input focus, as the program runs on
+    ''' a desktop: only then does Mono make main the owner of each dialog that ShowDialog opens.
+    ''' </summary>
+    Public Sub InMessageLoop(ByVal main As Form, ByVal act As Action)
+        Dim display = CType(Type.GetType("System.Windows.Forms.XplatUIX11, System.Windows.Forms").GetField("DisplayHandle", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), IntPtr)
+        XSetInputFocus(display, main.Handle, 1, IntPtr.Zero)
+        Dim context As New ApplicationContext, failure As Exception = Nothing
+        main.BeginInvoke(New MethodInvoker(Sub()
+                                               Try
+                                                   act()
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                               context.ExitThread()
+                                           End Sub))
+        Application.Run(context)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
     ''' <summary>Answers every message box with OK or Yes and leaves other forms open.</summary>
