@@ -43,13 +43,13 @@ Public Class GenerateCode_Java_ForAll
         Dim rootNode As WELDETONamespace = m_objProject.NamespaceProfile.RootNamespace
         ' CreateDirectory also succeeds when the folder already exists. Its full path becomes the
         ' base for every package folder below it.
-        Dim rootDirInfo As DirectoryInfo = System.IO.Directory.CreateDirectory(outputRootFolder + "\" + RootNSName)
+        Dim rootDirInfo As DirectoryInfo = System.IO.Directory.CreateDirectory(Path.Combine(outputRootFolder, RootNSName))
 
         For Each subns As WELDETONamespace In rootNode.ChildNamespace
             ' Folder names are lowercased in the same way as the package segments, because Java
             ' expects the folder path to match the package. For example, a root "MyApp" with a
-            ' child "Orders" gives package "myapp.orders" in <out>\myapp\orders.
-            Me.GenByPackage(RootNSName + "." + subns.NamespaceName.ToLower, subns, rootDirInfo.FullName + "\" + subns.NamespaceName.ToLower)
+            ' child "Orders" gives package "myapp.orders" in <out>/myapp/orders.
+            Me.GenByPackage(RootNSName + "." + subns.NamespaceName.ToLower, subns, Path.Combine(rootDirInfo.FullName, subns.NamespaceName.ToLower))
         Next
 
         ' Procedures held directly by the root namespace go into the root package. They are
@@ -81,7 +81,7 @@ Public Class GenerateCode_Java_ForAll
         If nsNode.ChildNamespace.Count > 0 Then
             'it has sub-namespace!! so, recurssively call itself with new parameters.
             For Each subns As WELDETONamespace In nsNode.ChildNamespace
-                Me.GenByPackage(rootPackageName + "." + subns.NamespaceName.ToLower, subns, packageOutputFolder + "\" + subns.NamespaceName.ToLower)
+                Me.GenByPackage(rootPackageName + "." + subns.NamespaceName.ToLower, subns, Path.Combine(packageOutputFolder, subns.NamespaceName.ToLower))
             Next
         End If
 
@@ -172,7 +172,7 @@ Public Class GenerateCode_Java_ForAll
         AddLine("}")
 
         'write class file
-        Dim classFQPath As String = outputDir + "\" + ClassName + ".java"
+        Dim classFQPath As String = Path.Combine(outputDir, ClassName + ".java")
         ' An existing file is overwritten. Two procedures that title-case to the same name in one
         ' folder leave only the last one written. With no encoding given, WriteAllText writes
         ' UTF-8 without a byte order mark.

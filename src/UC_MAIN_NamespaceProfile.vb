@@ -422,29 +422,29 @@ Public Class UC_MAIN_NamespaceProfile
     ''' Child packages are compiled before their parent, depth first. Names are lower-cased to match
     ''' the package folders. Only this package's own result is returned; the results of child
     ''' packages are not combined. Example: root "Shop" with child "Orders" gives pkgPath
-    ''' "\shop\orders".
+    ''' "shop/orders" ("shop\orders" on Windows).
     ''' </summary>
     Private Function CompileEachPackage(srcDir As String, pkgPath As String, ByVal nsNode As WELDETONamespace) As Boolean
         If nsNode.ChildNamespace.Count > 0 Then
             For Each ns As WELDETONamespace In nsNode.ChildNamespace
-                CompileEachPackage(srcDir, pkgPath & "\" & ns.NamespaceName.ToLower, ns)
+                CompileEachPackage(srcDir, Path.Combine(pkgPath, ns.NamespaceName.ToLower), ns)
             Next
         End If
         Return CompileJavaSource(srcDir, pkgPath)
     End Function
 
     ''' <summary>
-    ''' pkgPath starts with a backslash, so "d:\tempjar" and "\shop\orders" compile
-    ''' "d:\tempjar\shop\orders\*.java" into "d:\tempjar\bin". Any output on either stream, warnings
-    ''' included, counts as failure.
+    ''' pkgPath is relative to srcDir, so "/tmp/tempjar" and "shop/orders" compile the .java files
+    ''' of "/tmp/tempjar/shop/orders" into "/tmp/tempjar/bin". Any output on either stream,
+    ''' warnings included, counts as failure.
     ''' </summary>
     Private Function CompileJavaSource(srcDir As String, pkgPath As String) As Boolean
-        Dim binDir = srcDir & "\bin"
-        Dim long_srcDir = srcDir & pkgPath
+        Dim binDir = Path.Combine(srcDir, "bin")
+        Dim long_srcDir = Path.Combine(srcDir, pkgPath)
 
         If Not Directory.Exists(binDir) Then Directory.CreateDirectory(binDir)
 
-        Dim psi As New ProcessStartInfo("javac", String.Format(" {0}\*.java -d {1}", long_srcDir, binDir))
+        Dim psi As New ProcessStartInfo("javac", String.Format("{0} -d {1}", String.Join(" ", Directory.GetFiles(long_srcDir, "*.java")), binDir))
         ' With no classpath given, javac searches the current directory for sources too, so types
         ' from other packages resolve from the source tree rooted here.
         psi.WorkingDirectory = srcDir
@@ -475,9 +475,9 @@ Public Class UC_MAIN_NamespaceProfile
 
     Private Function JarClassFiles(srcDir As String) As Boolean
         ' Run inside bin, so entries start at the root package folder and the jar is written to
-        ' bin\<root>.jar. Only standard output is checked.
+        ' bin/<root>.jar. Only standard output is checked.
         Dim psi As New ProcessStartInfo("jar", String.Format("cf {0} {1}", (oProject.NamespaceProfile.RootNamespaceName.ToLower & ".jar"), oProject.NamespaceProfile.RootNamespaceName.ToLower))
-        psi.WorkingDirectory = srcDir & "\bin"
+        psi.WorkingDirectory = Path.Combine(srcDir, "bin")
         psi.RedirectStandardOutput = True
         psi.UseShellExecute = False
         psi.WindowStyle = ProcessWindowStyle.Normal
@@ -500,13 +500,14 @@ Public Class UC_MAIN_NamespaceProfile
             Exit Sub
         End If
 
-        ' Generated sources, class files and the jar all go under this folder.
-        Dim tempDir As String = "d:\tempjar"
+        ' Generated sources, class files and the jar all go under this folder; where there are no
+        ' drive letters, under the system's temporary folder.
+        Dim tempDir As String = If(Path.DirectorySeparatorChar = "\"c, "d:\tempjar", Path.Combine(Path.GetTempPath(), "tempjar"))
         Dim GenCode As New GenerateCode_Java_ForAll(oProject, 4)
         GenCode.ToCode(tempDir)
         ' The lower-cased root namespace name is the top package folder, which JarClassFiles later
         ' archives. The root package compiles last.
-        If Not CompileEachPackage(tempDir, "\" & oProject.NamespaceProfile.RootNamespace.NamespaceName.ToLower, oProject.NamespaceProfile.RootNamespace) Then
+        If Not CompileEachPackage(tempDir, oProject.NamespaceProfile.RootNamespace.NamespaceName.ToLower, oProject.NamespaceProfile.RootNamespace) Then
             MessageBox.Show("Java Compiler Error !!")
             Exit Sub
         End If
@@ -518,7 +519,7 @@ Public Class UC_MAIN_NamespaceProfile
         SaveFileDialog1.FileName = fname
         If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
             ' Overwrites an existing file at the chosen path.
-            File.Copy(tempDir & "\bin\" + fname, SaveFileDialog1.FileName, True)
+            File.Copy(Path.Combine(tempDir, "bin", fname), SaveFileDialog1.FileName, True)
         End If
 
 

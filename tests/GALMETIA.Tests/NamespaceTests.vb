@@ -140,14 +140,22 @@ Public Class NamespaceTests
         DiscardAll = False
     End Sub
 
-    ''' <summary>GEN JAR Lib's first step: a Java source per procedure, in a folder per package.</summary>
+    ''' <summary>GEN JAR Lib: the Java classes of every package, compiled and packed into the chosen JAR.</summary>
     <Fact>
-    Public Sub JavaSourcesAreWrittenPerPackage()
-        Dim folder = TempFolder()
-        Dim project = TemplateTests.ProjectWithEveryKind()
-        Call New GenerateCode_Java_ForAll(project, 4).ToCode(folder)
-        Dim written = Directory.GetFiles(folder, "*.java", SearchOption.AllDirectories).Select(Function(f) f.Substring(folder.Length).Replace("\", "/")).OrderBy(Function(f) f, StringComparer.Ordinal)
-        Assert.Equal({"/shop/Order_Count.java", "/shop/orders/Order_Add.java", "/shop/orders/archive/Order_All.java", "/shop/orders/archive/Order_List.java"}, written)
-        Assert.StartsWith("package shop.orders.archive;", File.ReadAllText(Path.Combine(folder, "shop", "orders", "archive", "Order_List.java")))
+    Public Sub GenJarLibPacksEveryPackage()
+        Dim main As New FrmMain
+        main.Show()
+        main.TabControl1.SelectedTab = main.TabPageNamespaceInfo
+        main.UC_MAIN_NamespaceProfile1.SetWELDETOProject(TemplateTests.ProjectWithEveryKind(), main)
+        Dim jar = Path.Combine(TempFolder(), "shop.jar")
+        Messages.Clear()
+        WithDialogs(Sub() main.UC_MAIN_NamespaceProfile1.ButGenJarFiles.PerformClick(),
+                    Sub(f) If IsMessageBox(f) Then Press(f, "OK") Else Choose(f, jar))
+        Assert.Empty(Messages)
+        Using zip As New Compression.ZipArchive(File.OpenRead(jar))
+            Dim classes = zip.Entries.Select(Function(e) e.FullName).Where(Function(n) n.EndsWith(".class") AndAlso Not n.Contains("$")).OrderBy(Function(n) n, StringComparer.Ordinal)
+            Assert.Equal({"shop/Order_Count.class", "shop/orders/Order_Add.class", "shop/orders/archive/Order_All.class", "shop/orders/archive/Order_List.class"}, classes)
+        End Using
+        main.Dispose()
     End Sub
 End Class
