@@ -48,6 +48,7 @@ Public Class FrmMain
 
         CodeWnd.Add(CodeFrm)
         MiCodeWnd.Add(MiCode)
+        UpdateMenuWindow()
 
     End Sub
 
@@ -70,10 +71,17 @@ Public Class FrmMain
 
         CodeWnd.Add(CodeFrm)
         MiCodeWnd.Add(MiCode)
+        UpdateMenuWindow()
     End Sub
 
     Public Sub UpdateMenuWindow()
-
+        ' The Windows menu keeps its own three items and lists an entry per code window after them.
+        Do While MenuItemWindows.MenuItems.Count > 3
+            MenuItemWindows.MenuItems.RemoveAt(3)
+        Loop
+        For Each MiCode As MenuItem In MiCodeWnd
+            MenuItemWindows.MenuItems.Add(MiCode)
+        Next
     End Sub
 
     Private Sub UpdateCaption()
@@ -120,12 +128,12 @@ Public Class FrmMain
         miCaller = CType(sender, MenuItem)
 
         Dim MiFrm As MenuItem
-        Dim CodeFrm As FrmClsResult
+        Dim CodeFrm As Form
 
 
         For Each MiFrm In MiCodeWnd
             If MiFrm Is miCaller Then
-                CodeFrm = CType(CodeWnd.Item(i), FrmClsResult)
+                CodeFrm = CType(CodeWnd.Item(i), Form)
                 CodeFrm.Focus()
                 CodeFrm.WindowState = FormWindowState.Normal
                 Exit For
@@ -215,6 +223,11 @@ Public Class FrmMain
                 Dim buildDlg As New FrmBuildProjectForCSC
                 buildDlg.SetWELDETOProject(objProject)
                 buildDlg.ShowDialog()
+                ' A build has written the DLL location and the raised version into the project.
+                If buildDlg.ACTION = FrmBuildProjectForCSC.User_Action.BUILD Then
+                    WELDETOProjectModified = True
+                    UC_MAIN_ProjectInfo1.SetWELDETOProject(objProject, Me)
+                End If
                 buildDlg.Dispose()
 
             Case Else
@@ -249,6 +262,7 @@ Public Class FrmMain
         Next
         CodeWnd.Clear()
         MiCodeWnd.Clear()
+        UpdateMenuWindow()
 
         '---- 20030228 Add
 

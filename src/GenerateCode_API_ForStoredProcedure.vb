@@ -53,7 +53,7 @@ Public Class GenerateCode_API_ForStoredProcedure
 
     Private Sub GenerateSpVoid()
 
-        ' The qualifier ends with a dot, for example "Db.Sales.", so the procedure name can be
+        ' The qualifier ends with a dot, for example "Db.Sales.", so the library's class name can be
         ' appended to it directly.
         Dim tmpStr As String = String.Empty
         For Each s As String In m_NamespaceList
@@ -64,7 +64,7 @@ Public Class GenerateCode_API_ForStoredProcedure
         ' passes it on. Otherwise the action takes no arguments. The signature and the call
         ' repeat the same test, so they must stay in step.
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
-            AddLine(TB(1) & "public IActionResult " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.StoredProcedureName & ".Param p)")
+            AddLine(TB(1) & "public IActionResult " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.ClassName & ".Param p)")
         Else
             AddLine(TB(1) & "public IActionResult " & m_ClassProfile.StoredProcedureName & "()")
         End If
@@ -72,9 +72,9 @@ Public Class GenerateCode_API_ForStoredProcedure
         AddLine(TB(1) & "{")
         AddLine(TB(2) & "ValidateApiKey();")
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
-            AddLine(TB(2) & tmpStr & m_ClassProfile.StoredProcedureName & ".Execute(p);")
+            AddLine(TB(2) & tmpStr & m_ClassProfile.ClassName & ".Execute(p);")
         Else
-            AddLine(TB(2) & tmpStr & m_ClassProfile.StoredProcedureName & ".Execute();")
+            AddLine(TB(2) & tmpStr & m_ClassProfile.ClassName & ".Execute();")
         End If
         ' Void procedures always answer 200 with no body.
         AddLine(TB(2) & "return Ok();")
@@ -91,7 +91,7 @@ Public Class GenerateCode_API_ForStoredProcedure
         Next
 
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
-            AddLine(TB(1) & "public string " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.StoredProcedureName & ".Param p)")
+            AddLine(TB(1) & "public string " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.ClassName & ".Param p)")
         Else
             AddLine(TB(1) & "public string " & m_ClassProfile.StoredProcedureName & "()")
         End If
@@ -102,9 +102,9 @@ Public Class GenerateCode_API_ForStoredProcedure
         AddLine(TB(2) & "ValidateApiKey();")
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
             ' The scalar result goes back to the client as a plain string.
-            AddLine(TB(2) & "string result = " & tmpStr & m_ClassProfile.StoredProcedureName & ".Execute(p);")
+            AddLine(TB(2) & "string result = " & tmpStr & m_ClassProfile.ClassName & ".Execute(p);")
         Else
-            AddLine(TB(2) & "string result =" & tmpStr & m_ClassProfile.StoredProcedureName & ".Execute();")
+            AddLine(TB(2) & "string result =" & tmpStr & m_ClassProfile.ClassName & ".Execute();")
         End If
         AddLine(TB(2) & "return result;")
         AddLine(TB(1) & "}")
@@ -120,9 +120,9 @@ Public Class GenerateCode_API_ForStoredProcedure
         Next
 
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
-            AddLine(TB(1) & "public IEnumerable<" & tmpStr & m_ClassProfile.StoredProcedureName & ".Row> " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.StoredProcedureName & ".Param p)")
+            AddLine(TB(1) & "public IEnumerable<" & tmpStr & m_ClassProfile.ClassName & ".Row> " & m_ClassProfile.StoredProcedureName & "([FromBody] " & tmpStr & m_ClassProfile.ClassName & ".Param p)")
         Else
-            AddLine(TB(1) & "public IEnumerable<" & tmpStr & m_ClassProfile.StoredProcedureName & ".Row> " & m_ClassProfile.StoredProcedureName & "()")
+            AddLine(TB(1) & "public IEnumerable<" & tmpStr & m_ClassProfile.ClassName & ".Row> " & m_ClassProfile.StoredProcedureName & "()")
         End If
 
         AddLine(TB(1) & "{")
@@ -131,9 +131,9 @@ Public Class GenerateCode_API_ForStoredProcedure
         If m_ClassProfile.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
             ' ExecuteArr returns an array, which satisfies the IEnumerable return type in the
             ' signature.
-            AddLine(TB(2) & tmpStr & m_ClassProfile.StoredProcedureName & ".Row[] result = " & tmpStr & m_ClassProfile.StoredProcedureName & ".ExecuteArr(p);")
+            AddLine(TB(2) & tmpStr & m_ClassProfile.ClassName & ".Row[] result = " & tmpStr & m_ClassProfile.ClassName & ".ExecuteArr(p);")
         Else
-            AddLine(TB(2) & tmpStr & m_ClassProfile.StoredProcedureName & ".Row[] result = " & tmpStr & m_ClassProfile.StoredProcedureName & ".ExecuteArr();")
+            AddLine(TB(2) & tmpStr & m_ClassProfile.ClassName & ".Row[] result = " & tmpStr & m_ClassProfile.ClassName & ".ExecuteArr();")
         End If
         AddLine(TB(2) & "return result;")
         AddLine(TB(1) & "}")

@@ -48,6 +48,10 @@ Public Class UC_MAIN_Operation
         Dim buildDlg As New FrmBuildProjectForCSC
         buildDlg.SetWELDETOProject(oProject)
         buildDlg.ShowDialog()
+        If buildDlg.ACTION = FrmBuildProjectForCSC.User_Action.BUILD Then
+            frmParent.WELDETOProjectModified = True
+            frmParent.UC_MAIN_ProjectInfo1.SetWELDETOProject(oProject, frmParent)
+        End If
         buildDlg.Dispose()
     End Sub
 

@@ -46,7 +46,7 @@ Public Class CodeWindowTests
 End Class
 
 Public Class CodeWindowJobTests
-    ''' <summary>Job 11: Copy, Save (the caption drops its star) and the Windows menu on every code window.</summary>
+    ''' <summary>Job 11: Copy, Save (the caption drops its star) and the Windows menu, with an entry that brings back each code window.</summary>
     <Fact>
     Public Sub CopySaveAndTheWindowsMenu()
         Dim main As New FrmMain
@@ -63,10 +63,16 @@ Public Class CodeWindowJobTests
         Assert.Equal("A [" & file & "]", a.Text)
         main.MenuItemMinimizeAllDocument.PerformClick()
         Assert.True(main.MdiChildren.All(Function(w) w.WindowState = FormWindowState.Minimized))
+        Dim entries = main.MenuItemWindows.MenuItems.Cast(Of MenuItem)().Skip(3).ToList()
+        Assert.Equal({"1. A", "2. B"}, entries.Select(Function(m) m.Text))
+        entries(0).PerformClick()
+        Assert.Equal(FormWindowState.Normal, a.WindowState)
+        Assert.Equal(1, main.MdiChildren.Count(Function(w) w.WindowState = FormWindowState.Minimized))
         main.MenuItemShowAllDocument.PerformClick()
         Assert.True(main.MdiChildren.All(Function(w) w.WindowState = FormWindowState.Normal))
         WithDialogs(Sub() main.MenuItemCloseAllDocument.PerformClick(), Sub(f) Press(f, "No"))
         Assert.Empty(main.MdiChildren)
+        Assert.Equal(3, main.MenuItemWindows.MenuItems.Count)
         main.Dispose()
     End Sub
 End Class

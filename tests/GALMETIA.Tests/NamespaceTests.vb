@@ -133,6 +133,9 @@ Public Class NamespaceTests
         Assert.Contains("public sealed class SpOrder_list", windows("All").RichTextBox1.Text)
         Assert.Contains("public sealed class DataProvider", windows("All").RichTextBox1.Text)
         Assert.Contains("Order_list(", windows("ObbligatoAPI").RichTextBox1.Text)
+        ' With the SP prefix on, the controller names the library's classes as GEN C# Code declares them.
+        Dim named = Text.RegularExpressions.Regex.Matches(windows("ObbligatoAPI").RichTextBox1.Text, "Shop\.(\w+)\.(Param|Row|Execute|ExecuteArr)\b").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).Distinct()
+        Assert.Equal({"SpOrder_list"}, named)
         SaveAll = True
         DiscardAll = True
         main.Dispose()

@@ -29,6 +29,26 @@ Public Class ProjectTests
         main.Dispose()
     End Sub
 
+    ''' <summary>Job 12: a build from the toolbar marks the project modified and shows the raised version, which a later Update and Save keep.</summary>
+    <Fact>
+    Public Sub BuildResultReachesProjectInfoAndTheSavedProject()
+        Dim project = server.Project()
+        project.ProjectInfo.CSCLocation = TemplateTests.CSharpCompiler
+        Dim main = ServerTests.OpenProject(project)
+        Messages.Clear()
+        WithDialogs(Sub() Invoke(main, "ToolBar1_ButtonClick", main.ToolBar1, New ToolBarButtonClickEventArgs(main.ToolBarButtonBuildProjectCSC)),
+                    Sub(f) If IsMessageBox(f) Then Press(f, "OK") Else CType(f, FrmBuildProjectForCSC).ButBuild.PerformClick())
+        Assert.Equal({"Build Success!"}, Messages)
+        Assert.EndsWith("*", main.Text)
+        main.UC_MAIN_ProjectInfo1.DataGrid1.CurrentRowIndex = 6
+        WithDialogs(Sub() main.UC_MAIN_ProjectInfo1.ButUpdate.PerformClick(), Sub(f) Press(f, "Cancel"))
+        WithMessages(Sub() main.MenuItemSaveWELDETOProject.PerformClick())
+        main.Dispose()
+        Dim saved = ServerTests.OpenProject(project.ProjectInfo.ProjectFileLocation)
+        Assert.Equal("1.0.0.1", ServerTests.Opened(saved).ProjectInfo.AsmVersion)
+        saved.Dispose()
+    End Sub
+
     ''' <summary>Job 4: File > Save Project (Ctrl+S) writes the .opx and clears the caption's star.</summary>
     <Fact>
     Public Sub FileSaveProjectWritesTheProject()
