@@ -48,9 +48,8 @@ Public Class FrmBuildProjectForCSC
         If ChkBackup.Checked Then
             If File.Exists(TxtDllLocation.Text) Then
                 LogIt("Start to backup " & TxtDllLocation.Text)
-                ' Time parts are joined without padding. For example, hour 1 with minute 23 and
-                ' hour 12 with minute 3 both give 123.
-                Dim backupFilePath As String = Path.GetDirectoryName(TxtDllLocation.Text) & "\" & Path.GetFileNameWithoutExtension(TxtDllLocation.Text) & "_" & Now().Year & Now().Month & Now.Day & Now.Hour & Now.Minute & Now.Second & Now.Millisecond & ".dll"
+                ' Each time part has its full width, so two times never give the same name.
+                Dim backupFilePath As String = Path.GetDirectoryName(TxtDllLocation.Text) & "\" & Path.GetFileNameWithoutExtension(TxtDllLocation.Text) & "_" & Now.ToString("yyyyMMddHHmmssfff") & ".dll"
 
                 File.Copy(TxtDllLocation.Text, backupFilePath)
 
@@ -87,19 +86,34 @@ Public Class FrmBuildProjectForCSC
         If Not File.Exists(strAdapterPath & "\_Template\Obbligato_CSC_Adapter.exe") Then
             ModGlobal.ErrMsg("Missing Obbligato_CSC_Adapter.exe, the build process is abort.")
             LogIt("Build process is failed.")
+            File.Delete(SrcFile)
+            File.Delete(ErrFile)
             Me.Enabled = True
             Exit Sub
         End If
 
 
         objProject.ProjectInfo.DllOutputLocation = TxtDllLocation.Text
+        objProject.ProjectInfo.AsmTitle = TxtAsmTitle.Text
+        objProject.ProjectInfo.AsmDescription = TxtAsmDescription.Text
 
         If ChkAutoInc.Checked Then
             Dim tmpAry() As String = TxtAsmVersion.Text.Split(".".ToCharArray)
+            Dim lastPart As Integer
 
-            tmpAry(3) = Convert.ToString(Convert.ToInt32(tmpAry(3)) + 1)
+            If tmpAry.Length <> 4 OrElse Not Integer.TryParse(tmpAry(3), lastPart) Then
+                ModGlobal.ExclMsg("You version number is not validate. Your shuld enter a validate version number such as ""2.0.1.3"" !")
+                LogIt("Build process is failed.")
+                File.Delete(SrcFile)
+                File.Delete(ErrFile)
+                Me.Enabled = True
+                Exit Sub
+            End If
+            tmpAry(3) = Convert.ToString(lastPart + 1)
             objProject.ProjectInfo.AsmVersion = tmpAry(0) & "." & tmpAry(1) & "." & tmpAry(2) & "." & tmpAry(3)
             TxtAsmVersion.Text = objProject.ProjectInfo.AsmVersion
+        Else
+            objProject.ProjectInfo.AsmVersion = TxtAsmVersion.Text
         End If
 
 

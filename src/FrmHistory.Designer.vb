@@ -88,7 +88,7 @@ Partial Class FrmHistory
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.ScrollAlwaysVisible = True
         Me.ListBox1.Size = New System.Drawing.Size(465, 316)
-        Me.ListBox1.Sorted = True
+        Me.ListBox1.Sorted = False
         Me.ListBox1.TabIndex = 6
         '
         'Panel2

@@ -20,7 +20,7 @@ Public Class FrmHistory
                     Dim StrArr() As String = Str.Split(vbCrLf.ToCharArray(0, 1))  ' == Chr(13) & Chr(10)
                     Dim j As Integer = 0
                     For j = 0 To UBound(StrArr)
-                        ' ListBox1 is sorted, so lines appear alphabetically, not in text order.
+                        ' ListBox1 is not sorted, so lines appear in their written order.
                         Me.ListBox1.Items.Add(StrArr(j).Trim)
                     Next j
 

@@ -189,12 +189,11 @@ Public Class FrmMain
                 OpenWELDETOProject()
             Case "SaveProject"
                 Try
-                    Dim objIO As System.IO.FileStream
-                    objIO = System.IO.File.Open(objProject.ProjectInfo.ProjectFileLocation, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-                    Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                    binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                    binFormatter.Serialize(objIO, objProject)
-                    objIO.Close()
+                    Using objIO As System.IO.FileStream = System.IO.File.Open(objProject.ProjectInfo.ProjectFileLocation, IO.FileMode.Create, IO.FileAccess.Write)
+                        Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                        binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                        binFormatter.Serialize(objIO, objProject)
+                    End Using
                     InfoMsg("Project saved!")
 
                     IsProjectModified = False
@@ -311,14 +310,14 @@ Public Class FrmMain
             Try
 
                 Dim classProfile As WELDETOClassProfile
-                Dim objIO As System.IO.FileStream
-                objIO = New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
-                Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                Using objIO As New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
+                    Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    binFormatter.Binder = New WELDETOSerializationBinder
 
-                classProfile = CType(binFormatter.Deserialize(objIO), WELDETOClassProfile)
+                    classProfile = CType(binFormatter.Deserialize(objIO), WELDETOClassProfile)
 
-                objIO.Close()
+                End Using
 
                 If classProfile.ClassProfileType = WELDETOClassProfile.WELDETOClassProfileType.TABLE Then
                     Dim wizard As FrmNewTableClassWizard
@@ -364,14 +363,17 @@ Public Class FrmMain
     End Sub
 
     Private Sub OpenWELDETOProject(ByVal filename As String)
+        ' A project already open is closed first, which asks to save it when it is modified.
+        CloseWELDETOProject()
         Try
             ProjectFileLocation = filename
-            Dim objIO As System.IO.FileStream = System.IO.File.Open(filename, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            objProject = CType(binFormatter.Deserialize(objIO), WELDETOProject)
+            Using objIO As System.IO.FileStream = System.IO.File.Open(filename, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                binFormatter.Binder = New WELDETOSerializationBinder
+                objProject = CType(binFormatter.Deserialize(objIO), WELDETOProject)
 
-            objIO.Close()
+            End Using
 
             If objProject.ProjectInfo.ProjectFileLocation.Equals(ProjectFileLocation) Then
                 IsProjectModified = False
@@ -422,12 +424,12 @@ Public Class FrmMain
 
                 System.IO.File.Delete(unZipFilePath)
 
+                Dim objConn As SqlClient.SqlConnection = Nothing
                 Try
 
                     Dim sqlStmts() As String
                     sqlStmts = Split(fileContent, "GO")
 
-                    Dim objConn As SqlClient.SqlConnection
                     Dim objCmd As SqlClient.SqlCommand
                     Dim SQLStmt As String
 
@@ -450,6 +452,8 @@ Public Class FrmMain
                     objConn.Close()
                 Catch ex As SqlClient.SqlException
                     ErrMsg(ex.Message)
+                Finally
+                    If Not IsNothing(objConn) Then objConn.Close()
                 End Try
 
             Catch ex As System.Security.Cryptography.CryptographicException
@@ -495,7 +499,7 @@ Public Class FrmMain
         If IsProjectModified Then
             Select Case YesNoMsg(objProject.ProjectInfo.ProjectName & " has been changed! Save it?")
                 Case MsgBoxResult.Yes
-                    objIO = System.IO.File.Open(objProject.ProjectInfo.ProjectFileLocation, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+                    objIO = System.IO.File.Open(objProject.ProjectInfo.ProjectFileLocation, IO.FileMode.Create, IO.FileAccess.Write)
                     Dim binFormatter As Runtime.Serialization.Formatters.Binary.BinaryFormatter
                     binFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
                     binFormatter.Serialize(objIO, objProject)

@@ -59,7 +59,8 @@ Public Class FrmNewSPClassWizard
     ''' This fills a 200-pixel-wide strip from y 30 down, behind the 180-pixel link column.
     ''' </summary>
     Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
-        CreateGraphics().FillRectangle(Brushes.ForestGreen, 0, 30, 200, 600)
+        MyBase.OnPaint(e)
+        e.Graphics.FillRectangle(Brushes.ForestGreen, 0, 30, 200, 600)
     End Sub
 
     Private Sub LL_DefineNs_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LL_DefineNs.LinkClicked

@@ -31,7 +31,8 @@ Public Class FrmNewTableClassWizard
         ChangeLL(4)
     End Sub
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Me.CreateGraphics.FillRectangle(Brushes.BlueViolet, 0, 30, 200, 600)
+        MyBase.OnPaint(e)
+        e.Graphics.FillRectangle(Brushes.BlueViolet, 0, 30, 200, 600)
     End Sub
     ''' <summary>
     ''' Any other id leaves every link violet and the panel empty.

@@ -131,6 +131,8 @@ Public Class FrmTestStoredProcedure
             ' Only SqlException is caught here; other exceptions reach the caller.
             ErrMsg("There is an exception thrown when execute " & spName & " :[" & ex.Message & "]")
 
+        Finally
+            myCon.Close()
         End Try
     End Sub
 

@@ -96,7 +96,7 @@ Partial Public Class FrmUC_Main_PropertyUpdate
         Else
             If Me.m_UpdateKind = PropertyUpdateKind.ASM_VERSION Then
                 Dim array() As String = TxtNewSetting.Text.Split(".".ToCharArray)
-                If array.Length <> 4 Then
+                If array.Length <> 4 OrElse System.Array.IndexOf(array, "") >= 0 Then
                     ExclMsg("You version number is not validate. Your shuld enter a validate version number such as ""2.0.1.3"" !")
                     TxtNewSetting.Focus()
                     Return

@@ -29,7 +29,7 @@ Public Class GenerateCode_API_ForAll
         ' Parcours du namespace racine
         ' --------------------------------------------------------------------------------
 
-        Dim oNamespaceCodeGeneration As New GenerateCode_API_ForNamespace(m_objProject, m_objProject.NamespaceProfile.RootNamespace, 4, 0)
+        Dim oNamespaceCodeGeneration As New GenerateCode_API_ForNamespace(m_objProject, m_objProject.NamespaceProfile.RootNamespace, m_TabSize, 0)
         ' Appended after the header because C# only allows using directives before any namespace
         ' declaration.
         m_Code.Append(oNamespaceCodeGeneration.ToCode())

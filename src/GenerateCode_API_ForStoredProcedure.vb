@@ -143,11 +143,10 @@ Public Class GenerateCode_API_ForStoredProcedure
     End Sub
 
     Private Sub GenerateIt()
-        BeginHttpAttribute()
-
         ' -Code-
         If Not IsNothing(m_ClassProfile.Parameters) Then
-            ' When Parameters is Nothing, no method is generated for this procedure.
+            ' When Parameters is Nothing, no method and no attribute is generated for this procedure.
+            BeginHttpAttribute()
             Select Case m_ClassProfile.ReturnType
                 Case WELDETOClassProfile.WELDETOClassProfileReturnType.VOID
                     GenerateSpVoid()

@@ -22,7 +22,7 @@ Public Class GenerateCode_CS_ForAll
 
         ' The namespace generator always gets tab size 4, whatever TabSize this class was
         ' given.
-        Dim codeGen As New GenerateCode_CS_ForNamespace(m_objProject, m_objProject.NamespaceProfile.RootNamespace, 4, 0)
+        Dim codeGen As New GenerateCode_CS_ForNamespace(m_objProject, m_objProject.NamespaceProfile.RootNamespace, m_TabSize, 0)
         m_Code.Append(codeGen.ToCode())
 
         Return m_Code.ToString

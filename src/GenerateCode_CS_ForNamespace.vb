@@ -47,7 +47,7 @@ Public Class GenerateCode_CS_ForNamespace
 
         ' Children are emitted before this namespace's own procedure classes.
         For Each objNamespace As WELDETONamespace In m_Namespace.ChildNamespace
-            Dim codeGen As New GenerateCode_CS_ForNamespace(m_Project, objNamespace, 4, m_Indent + 1)
+            Dim codeGen As New GenerateCode_CS_ForNamespace(m_Project, objNamespace, m_TabSize, m_Indent + 1)
             m_Code.Append(codeGen.ToCode)
         Next
 

@@ -402,13 +402,13 @@ Public Class GenerateCode_CS_ForStoredProcedure
 
   Public Sub ToCodeFile(ByVal filename As String)
     ' File.Create overwrites any existing file at filename.
-    Dim fs As IO.FileStream = IO.File.Create(filename)
-    Dim s As IO.StreamWriter = New IO.StreamWriter(fs)
+    Using fs As IO.FileStream = IO.File.Create(filename)
+      Dim s As IO.StreamWriter = New IO.StreamWriter(fs)
 
-    s.Write(ToCodeString())
-    ' Closing the writer flushes the text and also closes fs.
-    s.Close()
+      s.Write(ToCodeString())
+      ' Closing the writer flushes the text and also closes fs.
+      s.Close()
 
-    fs.Close()
+    End Using
   End Sub
 End Class

@@ -90,11 +90,11 @@ Public Class GenerateCode_CS_ForTable
         AddLine(TB(1) & "{")
         AddLine(TB(2) & "get")
         AddLine(TB(2) & "{")
-        AddLine(TB(3) & "return this.m_" & CType(row("Name"), String) & ";")
+        AddLine(TB(3) & "return this.m_" & Trim(Convert.ToString(row("Name"))).Replace("@", "") & ";")
         AddLine(TB(2) & "}")
         AddLine(TB(2) & "set")
         AddLine(TB(2) & "{")
-        AddLine(TB(3) & "this.m_" & CType(row("Name"), String) & " = value;")
+        AddLine(TB(3) & "this.m_" & Trim(Convert.ToString(row("Name"))).Replace("@", "") & " = value;")
         AddLine(TB(2) & "}")
         AddLine(TB(1) & "}")
       Next

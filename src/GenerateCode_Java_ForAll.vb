@@ -106,7 +106,7 @@ Public Class GenerateCode_Java_ForAll
 
         ' A Param class is emitted only when the parameter table has at least one row. A procedure
         ' with no parameters gets no Param class at all.
-        If Not IsNothing(spNode.Parameters.GetClassContentDataSet()) And spNode.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
+        If Not IsNothing(spNode.Parameters.GetClassContentDataSet()) AndAlso spNode.Parameters.GetClassContentDataSet.Tables(0).Rows.Count > 0 Then
             'parameter class
             '----------------------------------------------
             AddLine(TB(1) + "public static final class Param ")

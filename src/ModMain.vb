@@ -14,7 +14,13 @@ Friend Module ModMain
     Sub TestUC_Main()
         Dim fsIn As System.IO.FileStream = File.Open("C:\Inetpub\wwwroot\MORE\MoreWELDETO\MoreWELDETO.opx", FileMode.Open, FileAccess.Read)
         Dim bf As New BinaryFormatter
-        Dim o As WELDETOProject = bf.Deserialize(fsIn)
+        bf.Binder = New WELDETOSerializationBinder
+        Dim o As WELDETOProject
+        Try
+            o = bf.Deserialize(fsIn)
+        Finally
+            fsIn.Close()
+        End Try
 
         Dim aForm As FrmTest = New FrmTest
         aForm.SetWELDETOProject(o)

@@ -129,7 +129,7 @@ Module ModSQLTools
             Case "sql_variant"
                 type = SqlDbType.Variant
             Case "sysname"
-                type = SqlDbType.VarChar
+                type = SqlDbType.NVarChar
             Case "text"
                 type = SqlDbType.Text
             Case "timestamp"
@@ -192,7 +192,7 @@ Module ModSQLTools
             Case "sql_variant"
                 type = "SqlDbType.Variant"
             Case "sysname"
-                type = "SqlDbType.VarChar"
+                type = "SqlDbType.NVarChar"
             Case "text"
                 type = "SqlDbType.Text"
             Case "timestamp"
@@ -333,7 +333,7 @@ Module ModSQLTools
                 Return "java.time.Instant "
 
             Case "system.object"
-                Return "object "
+                Return "Object "
             ' Java has no built-in primitive for a GUID, so it is carried as its text form.
             Case "system.guid"
                 Return "String"

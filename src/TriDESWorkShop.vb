@@ -169,8 +169,10 @@ Public Class TriDesWorkShop
             tmpStrInput = Input.ReadToEnd
             Input.Close()
 
+            ' Decrypted before the target is created, so a failure leaves no file open or empty.
+            tmpStrInput = TriDESDescryptor(strKEY, strIV, tmpStrInput)
             Output = File.CreateText(DesFileName)
-            Output.Write(TriDESDescryptor(strKEY, strIV, tmpStrInput))
+            Output.Write(tmpStrInput)
             Output.Close()
 
             If DeleteSource Then File.Delete(SrcFileName)

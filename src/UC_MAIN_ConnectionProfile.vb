@@ -150,6 +150,7 @@ Public Class UC_MAIN_ConnectionProfile
                 lstDatabase.Items.Add(DTRD.Item(0))
 
             End While
+            DTRD.Close()
             Me.Enabled = True
             I = lstDatabase.Items.IndexOf(ConnectionProfile.InitialCatalog)
             If I >= 0 And I < lstDatabase.Items.Count Then
@@ -225,12 +226,12 @@ Public Class UC_MAIN_ConnectionProfile
         ConnectionProfile.WorkstationId = System.Windows.Forms.SystemInformation.ComputerName
         ConnectionProfile.InitialCatalog = lstDatabase.Text
 
-        ' ConnectionProfile.InitialCatalog has already taken the user's selection, so moving the
-        ' list back to the project's current catalog does not change what gets applied.
+        ' ConnectionProfile.InitialCatalog has already taken the user's selection, so the list
+        ' keeps showing the catalog that gets applied.
         I = -1
         For Each DB In lstDatabase.Items
             I = I + 1
-            If DB.Equals(oProject.ConnectionProfile.InitialCatalog) Then
+            If DB.Equals(ConnectionProfile.InitialCatalog) Then
                 lstDatabase.SelectedIndex = I
                 Exit For
             End If
@@ -245,6 +246,8 @@ Public Class UC_MAIN_ConnectionProfile
             Strcn.Close()
             Me.Enabled = True
             oProject.ConnectionProfile = ConnectionProfile
+            ' The project keeps the applied profile; later lists and tests fill a new one.
+            ConnectionProfile = New WELDETOConnectionProfile
             frmParent.WELDETOProjectModified = True
             ' The stored procedure view is reloaded after the new profile is assigned, so it reads
             ' from the server just applied.

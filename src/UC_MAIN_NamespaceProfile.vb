@@ -207,6 +207,9 @@ Public Class UC_MAIN_NamespaceProfile
             If (YesNoMsg("Do you want to delete namespace " & TreeView1.SelectedNode.Text & "? You will lose all information of it.") = vbYes) Then
                 Dim ns As NamespaceTreeNode = CType(selectedNode, NamespaceTreeNode)
                 ns.m_Namespace.RemoveFromParent()
+                ' The current namespace is the deleted one (selecting it made it current), so the
+                ' root takes its place.
+                frmParent.SetCurrentNamespace(oProject.NamespaceProfile.RootNamespace)
                 UpdateWELDETOProject()
                 frmParent.WELDETOProjectModified = True
 
@@ -265,9 +268,8 @@ Public Class UC_MAIN_NamespaceProfile
 
     End Sub
     ''' <summary>
-    ''' Unlike butUpdate, this builds each replacement against the root namespace and swaps it in
-    ''' the root, not in the namespace that owned the old profile. The link is hidden in the
-    ''' designer.
+    ''' Like butUpdate, this builds each replacement against the namespace that owned the old
+    ''' profile and swaps it in there. The link is hidden in the designer.
     ''' </summary>
     Private Sub LL_RefrehAll_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LL_RefrehAll.LinkClicked
         If IsNothing(oProject) Then Exit Sub
@@ -287,12 +289,12 @@ Public Class UC_MAIN_NamespaceProfile
             Dim o As WELDETOStoredProcedureClassProfile = nsRoot.FindSPinTree(row("SpName"))
             If Not o Is Nothing Then
                 If Not o.TimeStamp.Equals(row("TimeStamp")) Then
-                    Dim newProfile As WELDETOStoredProcedureClassProfile = UC_MAIN_StoredProecdureView.GiveMeStoredProcedureProfile(oProject, o.StoredProcedureName, nsRoot, row("TimeStamp"))
+                    Dim newProfile As WELDETOStoredProcedureClassProfile = UC_MAIN_StoredProecdureView.GiveMeStoredProcedureProfile(oProject, o.StoredProcedureName, o.OwnedNamespace, row("TimeStamp"))
                     If Not IsNothing(newProfile) Then
                         Dim n As New NeedUpdateProfile
                         n.ClassName = o.ClassName
                         n.newProfile = newProfile
-                        n.nNamespace = nsRoot
+                        n.nNamespace = o.OwnedNamespace
                         needUpdate.Add(n)
                     Else
                         sb.Append(o.StoredProcedureName & " can not be updated!" & vbCrLf)
@@ -401,6 +403,8 @@ Public Class UC_MAIN_NamespaceProfile
         End Try
         Dim str1 As String = proc.StandardOutput.ReadToEnd
         Dim str2 As String = proc.StandardError.ReadToEnd
+        proc.WaitForExit()
+        proc.Close()
 
         If (Not String.IsNullOrEmpty(str1) And str1.Contains("javac")) Or (Not String.IsNullOrEmpty(str2) And str2.Contains("javac")) Then
             Return True
@@ -455,8 +459,12 @@ Public Class UC_MAIN_NamespaceProfile
         Dim proc As New Process
         proc.StartInfo = psi
         proc.Start()
+        ' The error stream is read alongside, so a compiler that fills it is never left waiting.
+        Dim errRead = proc.StandardError.ReadToEndAsync()
         Dim str1 As String = proc.StandardOutput.ReadToEnd
-        Dim str2 As String = proc.StandardError.ReadToEnd
+        Dim str2 As String = errRead.Result
+        proc.WaitForExit()
+        proc.Close()
 
         str1 = str1.Trim
         If str2.Length > 0 Then
@@ -475,18 +483,23 @@ Public Class UC_MAIN_NamespaceProfile
 
     Private Function JarClassFiles(srcDir As String) As Boolean
         ' Run inside bin, so entries start at the root package folder and the jar is written to
-        ' bin/<root>.jar. Only standard output is checked.
+        ' bin/<root>.jar. Output on either stream counts as failure.
         Dim psi As New ProcessStartInfo("jar", String.Format("cf {0} {1}", (oProject.NamespaceProfile.RootNamespaceName.ToLower & ".jar"), oProject.NamespaceProfile.RootNamespaceName.ToLower))
         psi.WorkingDirectory = Path.Combine(srcDir, "bin")
         psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
         psi.UseShellExecute = False
         psi.WindowStyle = ProcessWindowStyle.Normal
         Dim proc As New Process
         proc.StartInfo = psi
         proc.Start()
+        Dim errRead = proc.StandardError.ReadToEndAsync()
         Dim str1 As String = proc.StandardOutput.ReadToEnd
+        Dim str2 As String = errRead.Result
+        proc.WaitForExit()
+        proc.Close()
         str1 = str1.Trim
-        If str1.Length = 0 Then
+        If str1.Length = 0 AndAlso str2.Trim.Length = 0 Then
             Return True
         Else
             Return False

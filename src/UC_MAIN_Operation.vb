@@ -26,10 +26,10 @@ Public Class UC_MAIN_Operation
 
         Try
 
-            Dim newfileStream As IO.FileStream = IO.File.Open(oProject.ProjectInfo.ProjectFileLocation, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-            Dim oSerializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            oSerializer.Serialize(newfileStream, oProject)
-            newfileStream.Close()
+            Using newfileStream As IO.FileStream = IO.File.Open(oProject.ProjectInfo.ProjectFileLocation, IO.FileMode.Create, IO.FileAccess.Write)
+                Dim oSerializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                oSerializer.Serialize(newfileStream, oProject)
+            End Using
             ' Cleared only after Serialize returns, so a failed write leaves the project marked
             ' modified.
             frmParent.WELDETOProjectModified = False

@@ -83,7 +83,7 @@ Public Class UC_MAIN_StoredProecdureView
             Exit Sub
         End If
         ' The root server node, image 0, is not a procedure and is ignored.
-        If Me.TreeView1.SelectedNode.ImageIndex = 0 Then Exit Sub
+        If IsNothing(Me.TreeView1.SelectedNode) OrElse Me.TreeView1.SelectedNode.ImageIndex = 0 Then Exit Sub
         ' New procedures are added under the namespace currently chosen in the parent form, so one
         ' must be chosen even when only an update follows.
         If IsNothing(Me.frmParent.GetCurrentNamespace) Then
@@ -113,9 +113,7 @@ Public Class UC_MAIN_StoredProecdureView
                 Call InfoMsg(foundedsp.StoredProcedureName & " is latest!")
             Else
                 If YesNoMsg(foundedsp.StoredProcedureName & " need to update. Do you want to update it to Obbligato Project?") = MsgBoxResult.Yes Then
-                    'remove old one
                     namesp = foundedsp.OwnedNamespace
-                    namesp.RemoveClassProfile(foundedsp.ClassName)
                     '加入新的SP
                     Dim spnew As WELDETOStoredProcedureClassProfile
                     ' The rebuilt profile goes back into the namespace that held the old one, not
@@ -125,6 +123,8 @@ Public Class UC_MAIN_StoredProecdureView
                     If IsNothing(spnew) Then
                         ExclMsg(spName & " is not recognized!")
                     Else
+                        'remove old one, only once its replacement is built
+                        namesp.RemoveClassProfile(foundedsp.ClassName)
                         frmParent.AddClassProfile(namesp, spnew)
                         ' The tree is rebuilt so the icon of the procedure changes to current.
                         Call Me.GetStoredProcedureFromWELDETOProject()
@@ -401,7 +401,7 @@ Public Class UC_MAIN_StoredProecdureView
                                     prm.Value = CType(sdr("SP_Default"), String)
                                 End If
                             Case "numeric"
-                                prm = New SqlClient.SqlParameter(Convert.ToString(sdr("SP_name")), SqlDbType.Real)
+                                prm = New SqlClient.SqlParameter(Convert.ToString(sdr("SP_name")), SqlDbType.Decimal)
                                 If CStr(sdr("SP_default")).Trim.ToLower.Equals("null") Then
                                     prm.Value = System.DBNull.Value
                                 Else
@@ -552,6 +552,8 @@ Public Class UC_MAIN_StoredProecdureView
         Catch excp As SqlException
             Call ErrMsg("There is an exception thrown when execute " & spName & " :[" & excp.Message & "] by getting stored-procedure header.")
             Return Nothing
+        Finally
+            ConnObj.Close()
         End Try
 
     End Function
@@ -562,6 +564,7 @@ Public Class UC_MAIN_StoredProecdureView
     End Sub
 
     Private Sub MenuItemExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemExecute.Click
+        If IsNothing(Me.TreeView1.SelectedNode) Then Exit Sub
         Call Me.frmParent.NewSpTestWindow(Me.TreeView1.SelectedNode.Text())
 
     End Sub

@@ -135,7 +135,7 @@ Public Class UC_NC_SP_Parameter
         If Type = "varchar" Or Type = "nvarchar" Then
             Try
                 nLength = Convert.ToInt32(Length)
-            Catch ex As System.FormatException
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
                 ExclMsg("Column Length is not Validate Format!")
                 Exit Sub
             End Try

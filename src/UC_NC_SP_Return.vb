@@ -192,7 +192,7 @@ Public Class UC_NC_SP_Return
         If Type = "varchar" Or Type = "nvarchar" Then
             Try
                 mLen = Convert.ToInt32(Length)
-            Catch ex As FormatException
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
                 Call ModGlobal.ExclMsg("Column Length is not Validate Format!")
                 Exit Sub
             End Try

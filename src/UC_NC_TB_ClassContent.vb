@@ -35,6 +35,8 @@ Public Class UC_NC_TB_ClassContent
     End Function
     Public Sub SetClassContent(ByVal dS1 As DataSet)
         DS = dS1
+        ' Once Load has bound the grid, it is bound again to the new data set.
+        If Not IsNothing(DataGrid1.DataSource) Then DataGrid1.DataSource = DS.Tables(0)
         DataGrid1.Refresh()
     End Sub
     Private Sub InitCombo()
@@ -146,7 +148,7 @@ Public Class UC_NC_TB_ClassContent
                 ' An empty or non-numeric length, such as "abc", raises FormatException and the
                 ' row is not added.
                 La = Convert.ToInt32(Length)
-            Catch ex As FormatException
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
                 ExclMsg("Column Length is not Validate Format!")
                 Exit Sub
             End Try

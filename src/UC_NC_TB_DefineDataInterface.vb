@@ -21,6 +21,8 @@ Public Class UC_NC_TB_DefineDataInterface
 
     Public Sub SetInterface(ByVal d As DataSet)
         DS = d
+        ' Once Load has bound the grid, it is bound again to the new data set.
+        If Not IsNothing(DataGrid1.DataSource) Then DataGrid1.DataSource = DS.Tables(0)
         DataGrid1.Refresh()
     End Sub
 
@@ -89,8 +91,7 @@ Public Class UC_NC_TB_DefineDataInterface
 
         DataGrid1.ReadOnly = True
 
-        ' The grid is bound only here, during Load, so a DataSet given through SetInterface must
-        ' arrive before Load to be shown.
+        ' The grid is bound here, during Load; SetInterface binds it again after that.
         DataGrid1.DataSource = DS.Tables(0)
 
     End Sub

@@ -29,14 +29,14 @@ Public Class UC_NC_TB_Finish
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
             ' FileMode.Create overwrites any existing file of that name.
-            Dim fs As New FileStream(SaveFileDialog1.FileName, FileMode.Create)
+            Using fs As New FileStream(SaveFileDialog1.FileName, FileMode.Create)
 
-            Dim formatter As New BinaryFormatter()
-            ' BinaryFormatter writes the whole object graph, so every type reachable from the
-            ' profile must be marked Serializable or this throws.
-            formatter.Serialize(fs, WELDETOClassProfile)
+                Dim formatter As New BinaryFormatter()
+                ' BinaryFormatter writes the whole object graph, so every type reachable from the
+                ' profile must be marked Serializable or this throws.
+                formatter.Serialize(fs, WELDETOClassProfile)
 
-            fs.Close()
+            End Using
 
             InfoMsg("Save Successful!")
         End If

@@ -8,7 +8,7 @@ Public Class UC_NP_Namespace
     Dim LIB_Namespace As WELDETONamespaceProfile
 
     Public Function GetRootNamespace() As String
-        GetRootNamespace = Me.TxtNamespace.Text
+        GetRootNamespace = Me.TxtRootNamespace.Text
     End Function
 
     Public Function GetNamespacesProfile() As WELDETONamespaceProfile
@@ -90,7 +90,7 @@ Public Class UC_NP_Namespace
     End Sub
 
     Private Sub ButRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButRemove.Click
-        If Me.DG_Namespace.CurrentRowIndex >= 0 Then
+        If Me.DG_Namespace.CurrentRowIndex >= 0 AndAlso Me.DG_Namespace.CurrentRowIndex < Me.DS_Namespace.Tables(0).Rows.Count Then
             ' The grid row index matches the table row index only because sorting is disabled in
             ' the table style.
             Me.DS_Namespace.Tables(0).Rows.RemoveAt(Me.DG_Namespace.CurrentRowIndex)

@@ -108,9 +108,9 @@ Imports System.Data.SqlClient
             strBuilder.Append("integrated security=SSPI;")
         Else
             strBuilder.Append("user id=" & UserId & ";")
+            strBuilder.Append("password=" & m_Password & ";")
         End If
         strBuilder.Append("persist security info=" & m_PersistSecurityInfo.ToString & ";")
-        If m_PersistSecurityInfo Then strBuilder.Append("password=" & m_Password & ";")
         strBuilder.Append("workstation id=" & m_WorkstationId & ";")
         strBuilder.Append("packet size=" & m_PacketSize & ";")
         Return strBuilder.ToString
@@ -120,8 +120,9 @@ Imports System.Data.SqlClient
 #Region "測試資料庫連線 "
     Public Function IsConnectionAvailable() As Boolean
         Try
-            GetConnectionObj().Open()
-            GetConnectionObj().Close()
+            Dim conn As SqlConnection = GetConnectionObj()
+            conn.Open()
+            conn.Close()
             Return True
         Catch e As SqlException
             Return False

@@ -124,7 +124,11 @@ End Class
         Next
 
         adamanager = New SqlDataAdapter(cmd)
-        adamanager.FillSchema(o_Table, SchemaType.Mapped)
+        Try
+            adamanager.FillSchema(o_Table, SchemaType.Mapped)
+        Finally
+            oConn.Close()
+        End Try
 
         ReturnResultSchema.Clear()
 
@@ -132,7 +136,6 @@ End Class
             ReturnResultSchema.AddContent(column.ColumnName, column.DataType, column.MaxLength, column.AllowDBNull, Convert.ToString(column.DefaultValue), "The result recordset column from " & StoredProcedureName, "", "")
         Next
 
-        oConn.Close()
 
     End Sub
 #End Region
@@ -190,6 +193,7 @@ End Class
         adamanager = New SqlDataAdapter(cmd)
         adamanager.FillSchema(o_Table, SchemaType.Mapped)
 
+        Me.m_TableContent.Clear()
         For Each column As DataColumn In o_Table.Columns
 
             Me.m_TableContent.AddContent(column.ColumnName, column.DataType, column.MaxLength, column.AllowDBNull, Convert.ToString(column.DefaultValue), "The result recordset column from " & Me.m_TableName, "", "")

@@ -139,9 +139,9 @@ Public Class FrmNewWELDETOProject
                 Else
                     Dim VersionDigit() As String = NP_Project.TxtAsmVersion.Text.Split(".".ToCharArray())
 
-                    ' Exactly four parts are required, so "2.0.1" and "2.0.1.3.4" are both
-                    ' rejected.
-                    If Not VersionDigit.Length = 4 Then
+                    ' Exactly four non-empty parts are required, so "2.0.1", "2.0.1.3.4" and
+                    ' "2..1.3" are all rejected.
+                    If Not VersionDigit.Length = 4 OrElse Array.IndexOf(VersionDigit, "") >= 0 Then
                         ExclMsg("You version number is not validate. Your shuld enter a validate version number such as ""2.0.1.3"" !")
                         SwitchPanel(NpPanel.PROJECT_SETTING)
                         NP_Project.TxtAsmVersion.Focus()

@@ -63,6 +63,9 @@ Public Class NamespaceTests
         SelectNode(main, "[Invoices]")
         NamespaceDialog(tab.ButRemoveClass)
         Assert.Equal({"Orders"}, children())
+        ' The deleted namespace was the current one; a namespace added next goes under the root.
+        NamespaceDialog(tab.ButAddNamespace, "Refunds")
+        Assert.Equal({"Orders", "Refunds"}, children())
         SelectNode(main, "[Shop]")
         ServerTests.DoubleClick(main, "Order_add")
         SelectNode(main, "SpOrder_add")

@@ -153,4 +153,37 @@ Public Class ProjectFileTests
         Assert.Equal("Kept", ServerTests.Opened(reopened).ProjectInfo.AsmTitle)
         reopened.Dispose()
     End Sub
+
+    ''' <summary>Job 3: opening over a modified project asks to save it first; a file that holds no project is refused.</summary>
+    <Fact>
+    Public Sub OpenAsksToSaveTheOpenProjectAndRefusesOtherFiles()
+        Dim main = ServerTests.OpenProject(server.Project())
+        main.WELDETOProjectModified = True
+        Dim other = Path.Combine(TempFolder(), "Names.opx")
+        Using stream = File.Create(other)
+            Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            formatter.Serialize(stream, New List(Of String) From {"Ann", "Bob"})
+        End Using
+        Messages.Clear()
+        WithDialogs(Sub() main.MenuItemOpenWELDETOProject.PerformClick(),
+                    Sub(f) If IsMessageBox(f) Then Press(f, "No", "OK") Else Choose(f, other))
+        Assert.Equal("Shop has been changed! Save it?", Messages(0))
+        Assert.StartsWith("Open Obbligato Project Fail, the project file is not validate.", Messages(1))
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Job 4: the Operation tab's Save Project over a longer file leaves just the project in it.</summary>
+    <Fact>
+    Public Sub SaveOverALongerFileLeavesNoOldBytes()
+        Dim main = ServerTests.OpenProject(server.Project())
+        Dim project = ServerTests.Opened(main)
+        project.NamespaceProfile.RootNamespace.RemoveChildNamespace("Orders")
+        main.TabControl1.SelectedTab = main.TabPageOperation
+        WithMessages(Sub() main.UC_MAIN_Operation1.ButSaveProject.PerformClick())
+        Dim written As New MemoryStream
+        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        formatter.Serialize(written, project)
+        Assert.Equal(written.Length, New FileInfo(project.ProjectInfo.ProjectFileLocation).Length)
+        main.Dispose()
+    End Sub
 End Class

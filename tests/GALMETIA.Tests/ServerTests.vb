@@ -93,6 +93,43 @@ Public Class ServerTests
         End Try
     End Sub
 
+    ''' <summary>Job 8: an update that is cancelled at the question to run the procedure keeps the profile already in the project.</summary>
+    <Fact>
+    Public Sub CancelledUpdateKeepsTheProcedure()
+        Dim main = OpenProject(server.Project())
+        DoubleClick(main, "Order_list")
+        Try
+            server.SetSchemaVersion("Order_list", "2")
+            Dim view = main.UC_MAIN_StoredProecdureView1
+            Invoke(view, "LL_Refresh_LinkClicked", Nothing, Nothing)
+            Messages.Clear()
+            view.TreeView1.SelectedNode = view.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Order_list")
+            WithDialogs(Sub() Invoke(view, "TreeView1_DoubleClick", view.TreeView1, EventArgs.Empty),
+                        Sub(f) Press(f, If(MessageText(f).Contains("need to update"), "Yes", "No"), "OK"))
+            Assert.Contains("Order_list need to update. Do you want to update it to Obbligato Project?", Messages)
+            Assert.Equal("1", Opened(main).NamespaceProfile.RootNamespace.FindSPinTree("Order_list").TimeStamp)
+        Finally
+            server.SetSchemaVersion("Order_list", "1")
+            main.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Job 8: a double-click or Execute with no procedure selected does nothing.</summary>
+    <Fact>
+    Public Sub NoSelectedProcedureDoesNothing()
+        Dim main = OpenProject(server.Project())
+        Dim view = main.UC_MAIN_StoredProecdureView1
+        view.TreeView1.SelectedNode = Nothing
+        Messages.Clear()
+        WithMessages(Sub()
+                         Invoke(view, "TreeView1_DoubleClick", view.TreeView1, EventArgs.Empty)
+                         view.MenuItemExecute.PerformClick()
+                     End Sub)
+        Assert.Empty(Messages)
+        Assert.Empty(main.MdiChildren)
+        main.Dispose()
+    End Sub
+
     ''' <summary>The program sends a parameter of each SQL type it knows, and reads back each column type.</summary>
     <Fact>
     Public Sub EveryParameterTypeTravelsAndEveryColumnTypeComesBack()
@@ -154,7 +191,12 @@ Public Class ServerTests
         WithMessages(Sub() tab.ButUpdate.PerformClick())
         Assert.Equal({"Connection Profile is updated.. "}, Messages)
         Assert.Equal("Archive", Opened(main).ConnectionProfile.InitialCatalog)
+        Assert.Equal("Archive", tab.lstDatabase.Text)
         Assert.Empty(main.UC_MAIN_StoredProecdureView1.TreeView1.Nodes(0).Nodes)
+        ' A test of another database without Update leaves the applied profile as it is.
+        tab.lstDatabase.SelectedItem = "Shop"
+        WithMessages(Sub() tab.ButTestConnection.PerformClick())
+        Assert.Equal("Archive", Opened(main).ConnectionProfile.InitialCatalog)
         main.Dispose()
     End Sub
 

@@ -37,7 +37,6 @@ Public Class StandIn
         Dim p = NewProject(TempFolder())
         p.ConnectionProfile.DataSource = DataSource
         p.ConnectionProfile.Password = Password
-        p.ConnectionProfile.PersistSecurityInfo = True
         Return p
     End Function
 

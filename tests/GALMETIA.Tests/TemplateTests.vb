@@ -124,6 +124,7 @@ Public Class TemplateTests
         archive.AddClassProfile(list)
         Dim all = Procedure(archive, "Order_all", WELDETOClassProfile.WELDETOClassProfileReturnType.RECORDSET)
         all.ReturnResultSchema.AddContent("OrderId", GetType(Integer), -1, False, "", "", "", "")
+        all.Parameters.AddContent("@Note", ModSQLTools.SQLDbType2DotNetType("sql_variant"), 8016, True, "null", "note", "", "sql_variant")
         archive.AddClassProfile(all)
         Return project
     End Function

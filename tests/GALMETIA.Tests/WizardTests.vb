@@ -16,7 +16,7 @@ Public Class WizardTests
         Dim main As New FrmMain
         main.Show()
         Messages.Clear()
-        Dim stepAfterBadVersion As Control = Nothing, namespacesAfterBadName As Integer = -1
+        Dim stepAfterBadVersion As Control = Nothing, namespacesAfterBadName As Integer = -1, rootNamespace As String = Nothing
         WithDialogs(Sub() main.MenuItemNewWELDETOProject.PerformClick(),
                     Sub(f)
                         If IsMessageBox(f) Then Press(f, "OK") : Return
@@ -38,7 +38,9 @@ Public Class WizardTests
                         Press(wizard, "Next")
                         Dim namespaces = CType(wizard.Panel1.Controls(0), UC_NP_Namespace)
                         namespaces.TxtRootNamespace.Text = "Shop"
+                        namespaces.ButRemove.PerformClick()
                         namespaces.TxtNamespace.Text = "1st"
+                        rootNamespace = namespaces.GetRootNamespace()
                         namespaces.ButAdd.PerformClick()
                         namespacesAfterBadName = namespaces.GetNamespacesProfile().RootNamespace.ChildNamespace.Count
                         namespaces.TxtNamespace.Text = "Orders"
@@ -52,6 +54,7 @@ Public Class WizardTests
                     End Sub)
         Assert.Equal("The first letter of namespace can not be a digit!", Messages(0))
         Assert.Equal(0, namespacesAfterBadName)
+        Assert.Equal("Shop", rootNamespace)
         Assert.StartsWith("You version number is not validate.", Messages(1))
         Assert.IsType(Of UC_NP_ProjectSetting)(stepAfterBadVersion)
         Assert.Equal("The Project is created successfully at [" & opx & "] !", Messages(2))
