@@ -32,11 +32,11 @@ Public Class ServerTests
         Return main.UC_MAIN_StoredProecdureView1.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().ToDictionary(Function(n) n.Text, Function(n) n.ImageIndex)
     End Function
 
-    ''' <summary>Job 8: a double-click on a procedure of the S.Procedure panel, answering Yes to each question.</summary>
-    Friend Shared Sub DoubleClick(ByVal main As FrmMain, ByVal procedure As String)
+    ''' <summary>Job 8: a double-click on a procedure of the S.Procedure panel, answering Yes to each question unless answer is given.</summary>
+    Friend Shared Sub DoubleClick(ByVal main As FrmMain, ByVal procedure As String, Optional ByVal answer As Action(Of Form) = Nothing)
         Dim view = main.UC_MAIN_StoredProecdureView1
         view.TreeView1.SelectedNode = view.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = procedure)
-        WithDialogs(Sub() Invoke(view, "TreeView1_DoubleClick", view.TreeView1, EventArgs.Empty), Sub(f) Press(f, "Yes", "OK"))
+        WithDialogs(Sub() Invoke(view, "TreeView1_DoubleClick", view.TreeView1, EventArgs.Empty), If(answer, Sub(f) Press(f, "Yes", "OK")))
     End Sub
 
     <Fact>
@@ -100,12 +100,9 @@ Public Class ServerTests
         DoubleClick(main, "Order_list")
         Try
             server.SetSchemaVersion("Order_list", "2")
-            Dim view = main.UC_MAIN_StoredProecdureView1
-            Invoke(view, "LL_Refresh_LinkClicked", Nothing, Nothing)
+            Invoke(main.UC_MAIN_StoredProecdureView1, "LL_Refresh_LinkClicked", Nothing, Nothing)
             Messages.Clear()
-            view.TreeView1.SelectedNode = view.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Order_list")
-            WithDialogs(Sub() Invoke(view, "TreeView1_DoubleClick", view.TreeView1, EventArgs.Empty),
-                        Sub(f) Press(f, If(MessageText(f).Contains("need to update"), "Yes", "No"), "OK"))
+            DoubleClick(main, "Order_list", Sub(f) Press(f, If(MessageText(f).Contains("need to update"), "Yes", "No"), "OK"))
             Assert.Contains("Order_list need to update. Do you want to update it to Obbligato Project?", Messages)
             Assert.Equal("1", Opened(main).NamespaceProfile.RootNamespace.FindSPinTree("Order_list").TimeStamp)
         Finally
