@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>Job 12: the build dialog turns the project into a DLL with the compiler adapter.</summary>
+''' <summary>The build dialog turns the project into a DLL with the compiler adapter.</summary>
 Public Class BuildTests
     Private Shared Function Build(ByVal project As WELDETOProject, ByVal setUp As Action(Of FrmBuildProjectForCSC)) As FrmBuildProjectForCSC
         Dim dialog As New FrmBuildProjectForCSC

@@ -1,7 +1,7 @@
 Imports GALMETIA
 
 Public Class CodeWindowTests
-    ''' <summary>Job 11: Close All Documents asks once, and Yes to all saves every unsaved window.</summary>
+    ''' <summary>Close All Documents asks once, and Yes to all saves every unsaved window.</summary>
     <Fact>
     Public Sub YesToAllSavesEveryWindowAfterOneQuestion()
         Dim main As New FrmMain
@@ -45,8 +45,8 @@ Public Class CodeWindowTests
     End Sub
 End Class
 
-Public Class CodeWindowJobTests
-    ''' <summary>Job 11: Copy, Save (the caption drops its star) and the Windows menu, with an entry that brings back each code window.</summary>
+Public Class CodeWindowMenuTests
+    ''' <summary>Copy, Save (the caption drops its star) and the Windows menu, with an entry that brings back each code window.</summary>
     <Fact>
     Public Sub CopySaveAndTheWindowsMenu()
         Dim main As New FrmMain

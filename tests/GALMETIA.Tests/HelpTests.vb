@@ -1,5 +1,5 @@
 Public Class HelpTests
-    ''' <summary>Job 14: the release list fills, and selecting a release shows its notes.</summary>
+    ''' <summary>The release list fills, and selecting a release shows its notes.</summary>
     <Fact>
     Public Sub VersionHistoryShowsTheNotesOfTheSelectedRelease()
         Dim main As New GALMETIA.FrmMain
@@ -19,7 +19,7 @@ Public Class HelpTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 15: About names the program and its version and closes with OK.</summary>
+    ''' <summary>About names the program and its version and closes with OK.</summary>
     <Fact>
     Public Sub AboutShowsNameAndVersion()
         Dim main As New GALMETIA.FrmMain

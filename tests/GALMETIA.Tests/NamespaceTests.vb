@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>Job 10: the Namespace tab.</summary>
+''' <summary>The Namespace tab.</summary>
 <Collection("Server")>
 Public Class NamespaceTests
     Private ReadOnly server As StandIn

@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>Job 6: the Project Info tab, whose Update edits the selected row in its dialog.</summary>
+''' <summary>The Project Info tab, whose Update edits the selected row in its dialog.</summary>
 Public Class ProjectInfoTests
     ''' <summary>Selects a row of a shown main window's Project Info tab and presses Update.</summary>
     Private Shared Function UpdateRow(ByVal row As Integer, ByVal project As WELDETOProject, ByVal answer As Action(Of Form)) As FrmMain

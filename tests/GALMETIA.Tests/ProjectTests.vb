@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>The main window's project jobs: save, build, test a procedure, close and exit.</summary>
+''' <summary>The main window's project commands: save, build, test a procedure, close and exit.</summary>
 <Collection("Server")>
 Public Class ProjectTests
     Private ReadOnly server As StandIn
@@ -9,7 +9,7 @@ Public Class ProjectTests
         Me.server = server
     End Sub
 
-    ''' <summary>Job 12: the toolbar's Build. C# and the Operation tab's Build Project open the build dialog on the project.</summary>
+    ''' <summary>The toolbar's Build. C# and the Operation tab's Build Project open the build dialog on the project.</summary>
     <Fact>
     Public Sub BuildButtonsOpenTheBuildDialog()
         Dim project = server.Project()
@@ -29,7 +29,7 @@ Public Class ProjectTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 12: a build from the toolbar marks the project modified and shows the raised version, which a later Update and Save keep.</summary>
+    ''' <summary>A build from the toolbar marks the project modified and shows the raised version, which a later Update and Save keep.</summary>
     <Fact>
     Public Sub BuildResultReachesProjectInfoAndTheSavedProject()
         Dim project = server.Project()
@@ -49,7 +49,7 @@ Public Class ProjectTests
         saved.Dispose()
     End Sub
 
-    ''' <summary>Job 4: File > Save Project (Ctrl+S) writes the .opx and clears the caption's star.</summary>
+    ''' <summary>File > Save Project (Ctrl+S) writes the .opx and clears the caption's star.</summary>
     <Fact>
     Public Sub FileSaveProjectWritesTheProject()
         Dim project = server.Project()
@@ -67,7 +67,7 @@ Public Class ProjectTests
         saved.Dispose()
     End Sub
 
-    ''' <summary>Job 9: Execute shows the procedure's name, description with its result kind, and a field per parameter.</summary>
+    ''' <summary>Execute shows the procedure's name, description with its result kind, and a field per parameter.</summary>
     <Fact>
     Public Sub ExecuteShowsTheProcedureAndItsParameters()
         Dim main = ServerTests.OpenProject(server.Project())
@@ -81,7 +81,7 @@ Public Class ProjectTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 5: File > Exit, or the close box, asks to save a modified project, saves it on Yes, and the program ends.</summary>
+    ''' <summary>File > Exit, or the close box, asks to save a modified project, saves it on Yes, and the program ends.</summary>
     <Theory>
     <InlineData(True)>
     <InlineData(False)>
@@ -120,7 +120,7 @@ Public Class ProjectFileTests
         Me.server = server
     End Sub
 
-    ''' <summary>Job 3: a project file found elsewhere than it was saved is re-based there and marked modified.</summary>
+    ''' <summary>A project file found elsewhere than it was saved is re-based there and marked modified.</summary>
     <Fact>
     Public Sub MovedProjectIsRebasedAndModified()
         Dim project = server.Project()
@@ -137,7 +137,7 @@ Public Class ProjectFileTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 5: Close Project asks to save a modified project and Yes writes it.</summary>
+    ''' <summary>Close Project asks to save a modified project and Yes writes it.</summary>
     <Fact>
     Public Sub CloseProjectAsksAndSaves()
         Dim project = server.Project()
@@ -154,7 +154,7 @@ Public Class ProjectFileTests
         reopened.Dispose()
     End Sub
 
-    ''' <summary>Job 3: opening over a modified project asks to save it first; a file that holds no project is refused.</summary>
+    ''' <summary>Opening over a modified project asks to save it first; a file that holds no project is refused.</summary>
     <Fact>
     Public Sub OpenAsksToSaveTheOpenProjectAndRefusesOtherFiles()
         Dim main = ServerTests.OpenProject(server.Project())
@@ -172,7 +172,7 @@ Public Class ProjectFileTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 4: the Operation tab's Save Project over a longer file leaves just the project in it.</summary>
+    ''' <summary>The Operation tab's Save Project over a longer file leaves just the project in it.</summary>
     <Fact>
     Public Sub SaveOverALongerFileLeavesNoOldBytes()
         Dim main = ServerTests.OpenProject(server.Project())

@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>The jobs that talk to SQL Server, against the stand-in.</summary>
+''' <summary>The commands that talk to SQL Server, against the stand-in.</summary>
 <Collection("Server")>
 Public Class ServerTests
     Private ReadOnly server As StandIn
@@ -9,7 +9,7 @@ Public Class ServerTests
         Me.server = server
     End Sub
 
-    ''' <summary>Job 3: Open Project, as File > Open Project does it, with the main window shown.</summary>
+    ''' <summary>Open Project, as File > Open Project does it, with the main window shown.</summary>
     Friend Shared Function OpenProject(ByVal project As WELDETOProject) As FrmMain
         WithMessages(Sub() project.Write())
         Return OpenProject(project.ProjectInfo.ProjectFileLocation)
@@ -32,7 +32,7 @@ Public Class ServerTests
         Return main.UC_MAIN_StoredProecdureView1.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().ToDictionary(Function(n) n.Text, Function(n) n.ImageIndex)
     End Function
 
-    ''' <summary>Job 8: a double-click on a procedure of the S.Procedure panel, answering Yes to each question unless answer is given.</summary>
+    ''' <summary>A double-click on a procedure of the S.Procedure panel, answering Yes to each question unless answer is given.</summary>
     Friend Shared Sub DoubleClick(ByVal main As FrmMain, ByVal procedure As String, Optional ByVal answer As Action(Of Form) = Nothing)
         Dim view = main.UC_MAIN_StoredProecdureView1
         view.TreeView1.SelectedNode = view.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = procedure)
@@ -52,7 +52,7 @@ Public Class ServerTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 8: VOID, SCALAR and RECORDSET procedures are added with their parameters and columns.</summary>
+    ''' <summary>VOID, SCALAR and RECORDSET procedures are added with their parameters and columns.</summary>
     <Fact>
     Public Sub DoubleClickAddsProceduresOfEveryKind()
         Dim main = OpenProject(server.Project())
@@ -75,7 +75,7 @@ Public Class ServerTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 8: a new schema version marks an added procedure out of date after Refresh View, and a double-click updates it.</summary>
+    ''' <summary>A new schema version marks an added procedure out of date after Refresh View, and a double-click updates it.</summary>
     <Fact>
     Public Sub ChangedSchemaVersionIsOutOfDateUntilUpdated()
         Dim main = OpenProject(server.Project())
@@ -93,7 +93,7 @@ Public Class ServerTests
         End Try
     End Sub
 
-    ''' <summary>Job 8: an update that is cancelled at the question to run the procedure keeps the profile already in the project.</summary>
+    ''' <summary>An update that is cancelled at the question to run the procedure keeps the profile already in the project.</summary>
     <Fact>
     Public Sub CancelledUpdateKeepsTheProcedure()
         Dim main = OpenProject(server.Project())
@@ -111,7 +111,7 @@ Public Class ServerTests
         End Try
     End Sub
 
-    ''' <summary>Job 8: a double-click or Execute with no procedure selected does nothing.</summary>
+    ''' <summary>A double-click or Execute with no procedure selected does nothing.</summary>
     <Fact>
     Public Sub NoSelectedProcedureDoesNothing()
         Dim main = OpenProject(server.Project())
@@ -155,7 +155,7 @@ Public Class ServerTests
         Assert.EndsWith("Obbligato Message:" & reason, Messages.Single())
     End Sub
 
-    ''' <summary>Job 7: Test Connection with a wrong password shows SQL Server's login message.</summary>
+    ''' <summary>Test Connection with a wrong password shows SQL Server's login message.</summary>
     <Fact>
     Public Sub TestConnectionWithAWrongPasswordShowsTheLoginFailure()
         Dim main = OpenProject(server.Project())
@@ -169,7 +169,7 @@ Public Class ServerTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 7: Update applies the profile only when its connection opens, and reloads the S.Procedure panel.</summary>
+    ''' <summary>Update applies the profile only when its connection opens, and reloads the S.Procedure panel.</summary>
     <Fact>
     Public Sub UpdateAppliesOnlyAWorkingConnection()
         Dim main = OpenProject(server.Project())
@@ -197,7 +197,7 @@ Public Class ServerTests
         main.Dispose()
     End Sub
 
-    ''' <summary>Job 2: the wizard's SQL step lists the server's databases.</summary>
+    ''' <summary>The wizard's SQL step lists the server's databases.</summary>
     <Fact>
     Public Sub WizardSqlStepListsTheDatabases()
         Dim main As New FrmMain

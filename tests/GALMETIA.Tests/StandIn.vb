@@ -3,7 +3,7 @@ Imports GALMETIA
 
 ''' <summary>
 ''' Starts the SQL Server stand-in (stubs/sqlserver) on a free port of this machine with a copy of
-''' the tests' catalog, for the tests of the jobs that talk to the server, and stops it after them.
+''' the tests' catalog, for the tests that talk to the server, and stops it after them.
 ''' </summary>
 Public Class StandIn
     Implements IDisposable

@@ -1,5 +1,5 @@
 Public Class StartTests
-    ''' <summary>Job 1: without one of its templates beside the exe the program names it and stops.</summary>
+    ''' <summary>Without one of its templates beside the exe the program names it and stops.</summary>
     <Fact>
     Public Sub RefusesToStartWithoutATemplate()
         Dim template = Path.Combine(TemplateFolder(), "Template_SQL.enc")

@@ -48,7 +48,7 @@ Public Class TemplateTests
         Assert.False(File.Exists(Path.Combine(folder, "Bad.dll")))
     End Sub
 
-    ''' <summary>Job 13: a wrong login is refused; after the right one a chosen SQL file replaces the locked template.</summary>
+    ''' <summary>A wrong login is refused; after the right one a chosen SQL file replaces the locked template.</summary>
     <Fact>
     Public Sub RefreshTemplateNeedsTheLoginAndLocksTheChosenFile()
         Dim main As New FrmMain

@@ -1,6 +1,6 @@
 Imports GALMETIA
 
-''' <summary>Job 2: the New Project wizard, step by step as a user goes through it.</summary>
+''' <summary>The New Project wizard, step by step as a user goes through it.</summary>
 <Collection("Server")>
 Public Class WizardTests
     Private ReadOnly server As StandIn
