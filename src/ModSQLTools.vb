@@ -10,55 +10,41 @@ Module ModSQLTools
         Dim t As System.Type
         Select Case LCase(dType)
             Case "bigint"
-                Dim v As Int64
-                t = v.GetType
+                t = GetType(Int64)
             Case "binary"
-                ' Only the array's type is used, so its length has no effect on the result. It is
-                ' 21 elements here and 2 in the other byte cases.
-                Dim v(20) As Byte
-                t = v.GetType
+                t = GetType(Byte())
             Case "bit"
-                Dim v As Boolean
-                t = v.GetType
+                t = GetType(Boolean)
             Case "char"
                 t = GetType(String)
             Case "datetime"
                 t = GetType(DateTime)
             Case "decimal"
-                Dim v As Decimal
-                t = v.GetType
+                t = GetType(Decimal)
             Case "float"
-                Dim v As Double
-                t = v.GetType
+                t = GetType(Double)
             Case "image"
-                Dim v(1) As Byte
-                t = v.GetType
+                t = GetType(Byte())
             Case "int"
-                Dim v As Int32
-                t = v.GetType
+                t = GetType(Int32)
             Case "money"
-                Dim v As Decimal
-                t = v.GetType
+                t = GetType(Decimal)
             Case "nchar"
                 t = GetType(String)
             Case "ntext"
                 t = GetType(String)
             Case "numeric"
-                Dim v As Decimal
-                t = v.GetType
+                t = GetType(Decimal)
             Case "nvarchar"
                 t = GetType(String)
             Case "real"
-                Dim v As Single
-                t = v.GetType
+                t = GetType(Single)
             Case "smalldatetime"
                 t = GetType(DateTime)
             Case "smallint"
-                Dim v As Int16
-                t = v.GetType
+                t = GetType(Int16)
             Case "smallmoney"
-                Dim v As Decimal
-                t = v.GetType
+                t = GetType(Decimal)
             Case "sysname"
                 t = GetType(String)
             Case "sql_variant"
@@ -66,16 +52,13 @@ Module ModSQLTools
             Case "text"
                 t = GetType(String)
             Case "timestamp"
-                Dim v(1) As Byte
-                t = v.GetType
+                t = GetType(Byte())
             Case "tinyint"
-                Dim v As Byte
-                t = v.GetType
+                t = GetType(Byte)
             Case "uniqueidentifier"
                 t = GetType(System.Guid)
             Case "varbinary"
-                Dim v(1) As Byte
-                t = v.GetType
+                t = GetType(Byte())
             Case "varchar"
                 t = GetType(String)
         End Select
