@@ -17,7 +17,7 @@ Public Class FrmHistory
                     Dim Str As String = CType(arrHistory(i), String)
                     ' Splits on the carriage return only; Trim then drops the line feed left at
                     ' the start of each later piece.
-                    Dim StrArr() As String = Str.Split(vbCrLf.ToCharArray(0, 1))  ' == Chr(13) & Chr(10)
+                    Dim StrArr() As String = Str.Split(vbCrLf.ToCharArray(0, 1))
                     Dim j As Integer = 0
                     For j = 0 To UBound(StrArr)
                         ' ListBox1 is not sorted, so lines appear in their written order.
@@ -52,7 +52,7 @@ Public Class FrmHistory
         If arrHistory.Count > 0 Then
             Me.Label1.Text = "Version History of " & Convert.ToString(arrDate(0))
             Dim Str As String = CType(arrHistory(0), String)
-            Dim StrArr() As String = Str.Split(vbCrLf.ToCharArray(0, 1))  ' == Chr(13) & Chr(10)
+            Dim StrArr() As String = Str.Split(vbCrLf.ToCharArray(0, 1))
             Dim j As Integer = 0
             For j = 0 To UBound(StrArr)
                 Me.ListBox1.Items.Add(StrArr(j).Trim)

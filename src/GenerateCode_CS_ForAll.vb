@@ -20,8 +20,6 @@ Public Class GenerateCode_CS_ForAll
         m_Code = New System.Text.StringBuilder(4096)
         AddHeader()
 
-        ' The namespace generator always gets tab size 4, whatever TabSize this class was
-        ' given.
         Dim codeGen As New GenerateCode_CS_ForNamespace(m_objProject, m_objProject.NamespaceProfile.RootNamespace, m_TabSize, 0)
         m_Code.Append(codeGen.ToCode())
 
