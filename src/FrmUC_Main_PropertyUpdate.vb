@@ -1,5 +1,5 @@
 Partial Public Class FrmUC_Main_PropertyUpdate
-    Public FalgSave As Boolean = False
+    Public SaveFlag As Boolean = False
     Public Enum PropertyUpdateKind
         PROJECT_NAME
         PROJECT_FILE_LOCATION
@@ -79,7 +79,7 @@ Partial Public Class FrmUC_Main_PropertyUpdate
     ''' <param name="e">The <see cref="System.EventArgs" /> instance containing the event data.</param>
     Private Sub ButCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButCancel.Click
         ' The form has no control box, so this button is the usual way to leave without a change.
-        FalgSave = False
+        SaveFlag = False
         Me.Close()
     End Sub
 
@@ -111,9 +111,9 @@ Partial Public Class FrmUC_Main_PropertyUpdate
                     Next
                 Next
             End If
-            ' The caller reads FalgSave and NewValue after the dialog closes, so both are set
+            ' The caller reads SaveFlag and NewValue after the dialog closes, so both are set
             ' before Close; Cancel leaves NewValue untouched.
-            FalgSave = True
+            SaveFlag = True
             NewValue = Me.TxtNewSetting.Text
             Me.Close()
         End If

@@ -3,7 +3,7 @@
 ''' is added (NewFlag) and its text (NewValue).
 ''' </summary>
 Partial Public Class FrmUC_Main_PropertyUpdateForTBSPPrefix
-    Public FalgSave As Boolean = False
+    Public SaveFlag As Boolean = False
     Public NewFlag As Boolean = False
     Public Enum PropertyPrefixUpdateKind
         TABLE_PREFIX
@@ -48,7 +48,7 @@ Partial Public Class FrmUC_Main_PropertyUpdateForTBSPPrefix
     End Sub
 
     Private Sub ButCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButCancel.Click
-        FalgSave = False
+        SaveFlag = False
         Me.Close()
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class FrmUC_Main_PropertyUpdateForTBSPPrefix
             ExclMsg("The value of new setting can not be empty!")
             TxtNewSetting.Focus()
         Else
-            FalgSave = True
+            SaveFlag = True
             NewFlag = ChkNewPrefix.Checked
             If NewFlag Then m_NewValue = TxtNewSetting.Text Else m_NewValue = ""
             Me.Close()

@@ -228,7 +228,7 @@ Public Class UC_MAIN_ProjectInfo
                 frm.ShowDialog()
                 ' The project is marked modified and the cell changed only when the dialog reports
                 ' a save. Closing the dialog without saving leaves both untouched.
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(DataGrid1.CurrentRowIndex).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -237,7 +237,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Project File Location -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.PROJECT_FILE_LOCATION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -246,7 +246,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Dll Location -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.DLL_LOACTION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -255,7 +255,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Document Output Location -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.DOC_LOACTION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -265,7 +265,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- VB Compiler Location -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.VBC_LOCATION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -275,7 +275,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- C# Compiler Location -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.CSC_LOCATION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -291,7 +291,7 @@ Public Class UC_MAIN_ProjectInfo
                     frmTB.UpdateKind(FrmUC_Main_PropertyUpdateForTBSPPrefix.PropertyPrefixUpdateKind.TABLE_PREFIX, True, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 End If
                 frmTB.ShowDialog()
-                If frmTB.FalgSave Then
+                If frmTB.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     ' NewFlag False means the prefix was turned off, so the marker is stored
                     ' instead of NewValue.
@@ -312,7 +312,7 @@ Public Class UC_MAIN_ProjectInfo
                     frmSP.UpdateKind(FrmUC_Main_PropertyUpdateForTBSPPrefix.PropertyPrefixUpdateKind.STORE_PROCEDURE_PREFIX, True, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 End If
                 frmSP.ShowDialog()
-                If frmSP.FalgSave Then
+                If frmSP.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     If frmSP.NewFlag Then
                         DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frmSP.NewValue()
@@ -326,7 +326,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Assembly Title -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.ASM_TITLE, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -335,7 +335,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Assembly Version -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.ASM_VERSION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
@@ -344,7 +344,7 @@ Public Class UC_MAIN_ProjectInfo
                 '----- Assembly Description -----
                 frm.UpdateKind(FrmUC_Main_PropertyUpdate.PropertyUpdateKind.ASM_DESCRIPTION, Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Name")), Convert.ToString(DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property")))
                 frm.ShowDialog()
-                If frm.FalgSave Then
+                If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
                     DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
