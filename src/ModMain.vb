@@ -39,28 +39,28 @@ Friend Module ModMain
     End Sub
 
     Private Function CheckTemplate() As Boolean
-        Dim ztmpPath As String = Path.GetDirectoryName(Application.ExecutablePath) + "\_Template\"
-        Dim ztmpWELDETOBaseFile As String = ztmpPath + "Template_WELDETO_Base_VB" + ".enc"
-        Dim ztmpWELDETOBaseFile_CS As String = ztmpPath + "Template_WELDETO_Base_CS" + ".enc"
-        Dim ztmpSQLFile As String = ztmpPath + "Template_SQL" + ".enc"
-        Dim ztmpVBCFile As String = ztmpPath + "WELDETO_VBCAdapter" + ".exe"
+        Dim templatePath As String = Path.GetDirectoryName(Application.ExecutablePath) + "\_Template\"
+        Dim WELDETOBaseFile As String = templatePath + "Template_WELDETO_Base_VB" + ".enc"
+        Dim WELDETOBaseFile_CS As String = templatePath + "Template_WELDETO_Base_CS" + ".enc"
+        Dim sqlTemplateFile As String = templatePath + "Template_SQL" + ".enc"
+        Dim vbcAdapterFile As String = templatePath + "WELDETO_VBCAdapter" + ".exe"
 
-        If Not File.Exists(ztmpWELDETOBaseFile) Then
+        If Not File.Exists(WELDETOBaseFile) Then
             ErrMsg("Can't find Obbligato class template for BASE class generator (VB.NET), Obbligato Class Generator can not offer service.")
             Return False
         End If
 
-        If Not File.Exists(ztmpWELDETOBaseFile_CS) Then
+        If Not File.Exists(WELDETOBaseFile_CS) Then
             ErrMsg("Can't find Obbligato class template for BASE class generator (C#), Obbligato Class Generator can not offer service.")
             Return False
         End If
 
-        If Not File.Exists(ztmpSQLFile) Then
+        If Not File.Exists(sqlTemplateFile) Then
             ErrMsg("Can't find Obbligato class template for SQL server, Obbligato Class Generator can not offer service.")
             Return False
         End If
 
-        If Not File.Exists(ztmpVBCFile) Then
+        If Not File.Exists(vbcAdapterFile) Then
             ErrMsg("Can't find VB Compiler Adapater for Obbligato class generator, Obbligato Class Generator can not offer service.")
             Return False
         End If
