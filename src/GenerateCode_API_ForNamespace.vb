@@ -55,14 +55,14 @@ Public Class GenerateCode_API_ForNamespace
         ' child "Sales" under "Db" gives ["Db", "Sales"].
         Dim nsList As New ArrayList
         nsList.Add(m_Namespace.NamespaceName)
-        RecursiveDecending(nsList, m_Namespace)
+        RecursiveDescending(nsList, m_Namespace)
 
         AddLine(TB(1) & "}")
         AddLine("}")
 
     End Sub
 
-    Private Function RecursiveDecending(ByRef nsList As ArrayList, ByRef curNsNode As WELDETONamespace) As String
+    Private Function RecursiveDescending(ByRef nsList As ArrayList, ByRef curNsNode As WELDETONamespace) As String
 
         ' Children are emitted before this node's own procedures. Each child works on a copy
         ' of the list, so siblings never see each other's names.
@@ -71,7 +71,7 @@ Public Class GenerateCode_API_ForNamespace
                 Dim nsList2 = New ArrayList
                 nsList2.AddRange(nsList)
                 nsList2.Add(objNsChild.NamespaceName)
-                RecursiveDecending(nsList2, objNsChild)
+                RecursiveDescending(nsList2, objNsChild)
             Next
         End If
 

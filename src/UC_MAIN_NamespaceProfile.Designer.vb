@@ -26,7 +26,7 @@ Partial Class UC_MAIN_NamespaceProfile
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
-    Friend WithEvents LL_RefrehAll As System.Windows.Forms.LinkLabel
+    Friend WithEvents LL_RefreshAll As System.Windows.Forms.LinkLabel
     Friend WithEvents ButToCode_CS As System.Windows.Forms.Button
     Friend WithEvents ButRenameNamespace As System.Windows.Forms.Button
     Friend WithEvents ButToCode_API As System.Windows.Forms.Button
@@ -46,7 +46,7 @@ Partial Class UC_MAIN_NamespaceProfile
         Me.ButToCode_API = New System.Windows.Forms.Button()
         Me.butUpdate = New System.Windows.Forms.Button()
         Me.ButToCode_CS = New System.Windows.Forms.Button()
-        Me.LL_RefrehAll = New System.Windows.Forms.LinkLabel()
+        Me.LL_RefreshAll = New System.Windows.Forms.LinkLabel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.ButAddNamespace = New System.Windows.Forms.Button()
@@ -84,7 +84,7 @@ Partial Class UC_MAIN_NamespaceProfile
         Me.Panel1.Controls.Add(Me.ButToCode_API)
         Me.Panel1.Controls.Add(Me.butUpdate)
         Me.Panel1.Controls.Add(Me.ButToCode_CS)
-        Me.Panel1.Controls.Add(Me.LL_RefrehAll)
+        Me.Panel1.Controls.Add(Me.LL_RefreshAll)
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.ButAddNamespace)
@@ -121,16 +121,16 @@ Partial Class UC_MAIN_NamespaceProfile
         Me.ButToCode_CS.TabIndex = 6
         Me.ButToCode_CS.Text = "GEN &C# Code"
         '
-        'LL_RefrehAll
+        'LL_RefreshAll
         '
-        Me.LL_RefrehAll.AutoSize = True
-        Me.LL_RefrehAll.Location = New System.Drawing.Point(139, 110)
-        Me.LL_RefrehAll.Name = "LL_RefrehAll"
-        Me.LL_RefrehAll.Size = New System.Drawing.Size(55, 12)
-        Me.LL_RefrehAll.TabIndex = 5
-        Me.LL_RefrehAll.TabStop = True
-        Me.LL_RefrehAll.Text = "Update All"
-        Me.LL_RefrehAll.Visible = False
+        Me.LL_RefreshAll.AutoSize = True
+        Me.LL_RefreshAll.Location = New System.Drawing.Point(139, 110)
+        Me.LL_RefreshAll.Name = "LL_RefreshAll"
+        Me.LL_RefreshAll.Size = New System.Drawing.Size(55, 12)
+        Me.LL_RefreshAll.TabIndex = 5
+        Me.LL_RefreshAll.TabStop = True
+        Me.LL_RefreshAll.Text = "Update All"
+        Me.LL_RefreshAll.Visible = False
         '
         'Label1
         '

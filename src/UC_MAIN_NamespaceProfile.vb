@@ -259,19 +259,19 @@ Public Class UC_MAIN_NamespaceProfile
     ''' appears at the next paint.
     ''' </summary>
     Private Sub LL_RefreshAll_UpdateText(current As Integer, total As Integer)
-        LL_RefrehAll.Enabled = False
-        Dim s As String = LL_RefrehAll.Text
-        LL_RefrehAll.Text = "Updating:" & current & "/" & total
-        LL_RefrehAll.Refresh()
-        LL_RefrehAll.Text = s
-        LL_RefrehAll.Enabled = True
+        LL_RefreshAll.Enabled = False
+        Dim s As String = LL_RefreshAll.Text
+        LL_RefreshAll.Text = "Updating:" & current & "/" & total
+        LL_RefreshAll.Refresh()
+        LL_RefreshAll.Text = s
+        LL_RefreshAll.Enabled = True
 
     End Sub
     ''' <summary>
     ''' Like butUpdate, this builds each replacement against the namespace that owned the old
     ''' profile and swaps it in there. The link is hidden in the designer.
     ''' </summary>
-    Private Sub LL_RefrehAll_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LL_RefrehAll.LinkClicked
+    Private Sub LL_RefreshAll_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LL_RefreshAll.LinkClicked
         If IsNothing(oProject) Then Exit Sub
         Dim needUpdate As New ArrayList
 
