@@ -407,14 +407,14 @@ Public Class FrmMain
 
         If System.IO.File.Exists(templatePath & "\Template_SQL.enc") Then
             Try
-                Dim unZipFilePath As String = System.IO.Path.GetTempFileName()
+                Dim unlockedFilePath As String = System.IO.Path.GetTempFileName()
                 '20020305.不再使用明文压缩，请使用密码保护
-                TriDesWorkShop.TriDESUnlockFile(_TemplatePassword, templatePath & "\Template_SQL.enc", unZipFilePath, False)
+                TriDesWorkShop.TriDESUnlockFile(_TemplatePassword, templatePath & "\Template_SQL.enc", unlockedFilePath, False)
 
                 Dim fsSrc As System.IO.FileStream
                 Dim objReader As System.IO.StreamReader
 
-                fsSrc = System.IO.File.Open(unZipFilePath, IO.FileMode.Open, System.IO.FileAccess.Read)
+                fsSrc = System.IO.File.Open(unlockedFilePath, IO.FileMode.Open, System.IO.FileAccess.Read)
                 objReader = New System.IO.StreamReader(fsSrc)
 
                 fileContent = objReader.ReadToEnd
@@ -422,7 +422,7 @@ Public Class FrmMain
                 objReader.Close()
                 fsSrc.Close()
 
-                System.IO.File.Delete(unZipFilePath)
+                System.IO.File.Delete(unlockedFilePath)
 
                 Dim objConn As SqlClient.SqlConnection = Nothing
                 Try

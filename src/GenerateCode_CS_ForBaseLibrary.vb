@@ -5,24 +5,24 @@ Public Class GenerateCode_CS_ForBaseLibrary
     ''' fills in the connection string and root namespace placeholders.
     ''' </summary>
     Public Shared Function ToCode(ByVal ConnStr As String, ByVal RootNamespace As String) As String
-        Dim tmpPath As String = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\_Template"
+        Dim templatePath As String = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\_Template"
 
-        If IO.File.Exists(tmpPath & "\Template_WELDETO_Base_CS.enc") Then
+        If IO.File.Exists(templatePath & "\Template_WELDETO_Base_CS.enc") Then
             Try
                 ' The decrypted text passes through a temporary file, which is deleted once it
                 ' has been read.
-                Dim tmpSpFile = IO.Path.GetTempFileName
-                TriDesWorkShop.TriDESUnlockFile(_TemplatePassword, tmpPath & "\Template_WELDETO_Base_CS.enc", tmpSpFile, False)
+                Dim unlockedFilePath = IO.Path.GetTempFileName
+                TriDesWorkShop.TriDESUnlockFile(_TemplatePassword, templatePath & "\Template_WELDETO_Base_CS.enc", unlockedFilePath, False)
 
                 Dim tmpString As String
                 Dim rd As IO.StreamReader
                 Dim fs As IO.FileStream
-                fs = System.IO.File.Open(tmpSpFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                fs = System.IO.File.Open(unlockedFilePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 rd = New IO.StreamReader(fs)
                 tmpString = rd.ReadToEnd
                 rd.Close()
                 fs.Close()
-                System.IO.File.Delete(tmpSpFile)
+                System.IO.File.Delete(unlockedFilePath)
 
                 tmpString = tmpString.Replace("@@@CONNECTION_STRING@@@", ConnStr)
                 tmpString = tmpString.Replace("@@@ROOT_NAMESPACE@@@", RootNamespace)
