@@ -82,14 +82,14 @@ Public Class SQLStoredProcedureInfo
     Dim CONN As SqlConnection
 
     Private Sub initDS()
-        Dim DC_TableName As New DataColumn("SPName")
-        DC_TableName.DataType = GetType(System.String)
+        Dim DC_SPName As New DataColumn("SPName")
+        DC_SPName.DataType = GetType(System.String)
 
         Dim DC_TimeStamp As New DataColumn("TimeStamp")
         DC_TimeStamp.DataType = GetType(System.String)
 
         Dim DT As New DataTable("TableInfo")
-        DT.Columns.Add(DC_TableName)
+        DT.Columns.Add(DC_SPName)
         DT.Columns.Add(DC_TimeStamp)
 
         DS = New DataSet("TableInfoDataSet")
@@ -141,7 +141,7 @@ Public Class SQLStoredProcedureInfo
         Throw New Exception("The Table Name is not in the SQLStoredProcedureInfo class")
     End Function
 
-    Public ReadOnly Property GetTableInfoDataSet() As DataSet
+    Public ReadOnly Property GetStoredProcedureInfoDataSet() As DataSet
         Get
             Return Me.DS
         End Get

@@ -281,9 +281,9 @@ Public Class UC_MAIN_NamespaceProfile
         Dim nsRoot As WELDETONamespace = oProject.NamespaceProfile.RootNamespace
 
         Dim sb As New StringBuilder
-        Dim total As Integer = SpInfo.GetTableInfoDataSet.Tables(0).Rows.Count
+        Dim total As Integer = SpInfo.GetStoredProcedureInfoDataSet.Tables(0).Rows.Count
         Dim count As Integer = 0
-        For Each row As DataRow In SpInfo.GetTableInfoDataSet.Tables(0).Rows
+        For Each row As DataRow In SpInfo.GetStoredProcedureInfoDataSet.Tables(0).Rows
             ' Stored procedures in the database that no class profile maps to are skipped. Only
             ' profiles whose stored timestamp differs from the row's are regenerated.
             Dim o As WELDETOStoredProcedureClassProfile = nsRoot.FindSPinTree(row("SpName"))
@@ -337,9 +337,9 @@ Public Class UC_MAIN_NamespaceProfile
 
         Dim sb As New StringBuilder
         ' With zero rows the loop never runs and the result is "Update success!".
-        Dim total As Integer = SpInfo.GetTableInfoDataSet.Tables(0).Rows.Count
+        Dim total As Integer = SpInfo.GetStoredProcedureInfoDataSet.Tables(0).Rows.Count
         Dim count As Integer = 0
-        For Each row As DataRow In SpInfo.GetTableInfoDataSet.Tables(0).Rows
+        For Each row As DataRow In SpInfo.GetStoredProcedureInfoDataSet.Tables(0).Rows
             Dim o As WELDETOStoredProcedureClassProfile = nsRoot.FindSPinTree(row("SpName"))
             If Not o Is Nothing Then
                 If Not o.TimeStamp.Equals(row("TimeStamp")) Then

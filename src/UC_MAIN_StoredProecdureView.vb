@@ -47,7 +47,7 @@ Public Class UC_MAIN_StoredProecdureView
             Dim drtmp As DataRow
             Dim spTmp As WELDETOStoredProcedureClassProfile
 
-            For Each drtmp In Me.SpInfo.GetTableInfoDataSet.Tables(0).Rows
+            For Each drtmp In Me.SpInfo.GetStoredProcedureInfoDataSet.Tables(0).Rows
                 ' Lookup is by procedure name across the whole namespace tree, not by class name,
                 ' since the class name may carry the project prefix.
                 spTmp = oProject.NamespaceProfile.RootNamespace.FindSPinTree(Convert.ToString(drtmp("SpName")))
