@@ -208,14 +208,14 @@ Public Class UC_NC_SP_Return
             End If
         Next
         ' Add New Field
-        Dim CurrencyRow As DataRow
-        CurrencyRow = DS.Tables(0).NewRow()
-        CurrencyRow("Name") = Name
-        CurrencyRow("Type") = Type
+        Dim NewRow As DataRow
+        NewRow = DS.Tables(0).NewRow()
+        NewRow("Name") = Name
+        NewRow("Type") = Type
         ' Stored as 0 for every type other than varchar and nvarchar.
-        CurrencyRow("Length") = mLen   'Only valid in varchar or nvarchar
-        CurrencyRow("Nullable") = IsNullable
-        DS.Tables(0).Rows.Add(CurrencyRow)
+        NewRow("Length") = mLen   'Only valid in varchar or nvarchar
+        NewRow("Nullable") = IsNullable
+        DS.Tables(0).Rows.Add(NewRow)
         Me.DataGrid1.Refresh()
     End Sub
 
