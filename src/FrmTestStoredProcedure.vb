@@ -37,7 +37,6 @@ Public Class FrmTestStoredProcedure
         Dim Msg1 As New SqlParameter("@MSG1", SqlDbType.NVarChar, 50)
         Dim Msg2 As New SqlParameter("@MSG2", SqlDbType.NVarChar, 50)
         Dim objName As New SqlParameter("@objName", spName)
-        Dim returnVal As SqlParameter = Nothing
 
         Msg1.Direction = ParameterDirection.Output
         Msg2.Direction = ParameterDirection.Output

@@ -233,15 +233,13 @@ Public Class UC_MAIN_NamespaceProfile
 
     Private Sub ToCode_CS()
         Dim GenCode As New GenerateCode_CS_ForAll(oProject, 4)
-        Dim str As String = GenCode.ToCode()
-        frmParent.NewCodeWindow("All Library", str)
+        frmParent.NewCodeWindow("All Library", GenCode.ToCode())
 
     End Sub
 
     Private Sub ToCode_API()
         Dim GenCode As New GenerateCode_API_ForAll(oProject, 4)
-        Dim str As String = GenCode.ToCode()
-        frmParent.NewCodeWindow("Obbligato WEB API", str)
+        frmParent.NewCodeWindow("Obbligato WEB API", GenCode.ToCode())
 
     End Sub
     Private Sub TreeView1_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeView1.AfterSelect

@@ -42,7 +42,6 @@ Public Class UC_MAIN_StoredProecdureView
 
             Dim tn As New TreeNode("SQL Server:" & Me.oProject.ConnectionProfile.DataSource, 0, 0)
 
-            Dim sb As New System.Text.StringBuilder
             Dim founded As Boolean
             Dim drtmp As DataRow
             Dim spTmp As WELDETOStoredProcedureClassProfile

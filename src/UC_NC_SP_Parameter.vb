@@ -196,8 +196,7 @@ Public Class UC_NC_SP_Parameter
     Private Sub DebugDS()
         For Each objRow As DataRow In DS.Tables(0).Rows 'data rows
             For Each Rowdata As Object In objRow.ItemArray
-                Dim obj As Object = Rowdata
-                Debug.Write(Convert.ToString(obj) & ", ")
+                Debug.Write(Convert.ToString(Rowdata) & ", ")
             Next
             Debug.WriteLine("") ' end of row display
         Next
