@@ -230,7 +230,7 @@ Public Class UC_MAIN_ProjectInfo
                 ' a save. Closing the dialog without saving leaves both untouched.
                 If frm.SaveFlag Then
                     frmParent.WELDETOProjectModified = True
-                    DS_PrjInfo.Tables(DataGrid1.CurrentRowIndex).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
+                    DS_PrjInfo.Tables(0).Rows(DataGrid1.CurrentRowIndex).Item("Property") = frm.NewValue
                 End If
             Case 1
 
